@@ -1,0 +1,61 @@
+Partial Class FrmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents HelpMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents IndexToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents AboutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolTip As System.Windows.Forms.ToolTip
+    Friend WithEvents StateToolStripStatusLabel As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents StatusStrip As System.Windows.Forms.StatusStrip
+    Friend WithEvents ToolStrip As System.Windows.Forms.ToolStrip
+    Friend WithEvents OpenToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents SaveToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents PrintPreviewToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PrintToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents PrintSetupToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveAsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NewToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FileMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SaveToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuStrip As System.Windows.Forms.MenuStrip
+    Friend WithEvents ConnectMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PortToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents LanguageMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TreeView1 As System.Windows.Forms.TreeView
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents WriteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ReadToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ReadToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents WriteToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ModAddrToolStripLabel As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents PortToolStripLabel As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents PortToolStripComboBox As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents RefreshToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ConfigToolStripLabel As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents ConfigToolStripTextBox As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents OptionToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ModToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PermissionToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PicConnToolStripStatusLabel As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents StateToolStripProgressBar As System.Windows.Forms.ToolStripProgressBar
+    Friend WithEvents BtnCancel As System.Windows.Forms.Button
+    Friend WithEvents ToolStripStatusLabel2 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents Warn1 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ModAddrToolStripComboBox As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents TmrWork As System.Windows.Forms.Timer
+    Friend WithEvents HGM501ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 简体中文CHSToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 英文EnglishToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Warn2 As System.Windows.Forms.ToolStripStatusLabel
+
+End Class
