@@ -1,3 +1,4 @@
+Imports CMMS.Initvalue_CMM366_WiFi
 Public Class CMM366_WiFi
     Inherits Controller
     Sub New()

@@ -66,6 +66,18 @@ Module Define
     ''' </summary>
     Public OperatePW(1, 1) As String                '---操作密码
     Public OperatePower As Byte                    '---操作等级
+    ''' <summary>
+    ''' Operate levels, lowest first; Main_Work lets 监视, 用户, 厂家 and 测试 write a configuration
+    ''' and 监视, 自检, 厂家 and 测试 write calibration.
+    ''' </summary>
+    Public Enum OperatePowers
+        只读
+        自检
+        监视
+        用户
+        厂家
+        测试
+    End Enum
     Public _BaudRate As Integer                    '---波特率
     '=====软件变量
 

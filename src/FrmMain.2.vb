@@ -386,7 +386,7 @@ Partial Public Class FrmMain
 
 #Region "关于"
     Private Sub AboutToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AboutToolStripMenuItem.Click
-        frm_About.ShowDialog()
+        frmAbout.ShowDialog()
     End Sub
 #End Region
 

@@ -91,12 +91,14 @@ Partial Public Class FrmMain
         End If
     End Sub
 
+    Dim keyname As String = ""
+
     ''' <summary>
     ''' Keyboard sequence that shows or hides the data adjust node. In KeyPress, Chr(10) arrives for
     ''' Ctrl+J and Chr(26) for Ctrl+Z, so Ctrl+J followed by Ctrl+Z toggles the node. Any other key
     ''' clears the buffer.
     ''' </summary>
-    Private Sub FrmMain_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub FrmMain_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Me.KeyPress
         ' No adjust node is ever offered while the configuration's name equals ContrNames(14).
         If Define.ContrConfig.Name = Define.ContrNames(14) Then Exit Sub
         If e.KeyChar = Chr(10) Then
@@ -468,10 +470,7 @@ Partial Public Class FrmMain
         End If
     End Sub
 
-    ''' <summary>
-    ''' This handler is wired to only one menu item, while each of the others is bound to two.
-    ''' </summary>
-    Private Sub CMM366B4GSCGCToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CMM366B4GSCGCToolStripMenuItem.Click
+    Private Sub CMM366B4GSCGCToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CMM366B4GSCGCToolStripMenuItem.Click, CMM366B4GSCGCToolStripMenuItem1.Click
         If MsgBox(Info(info_Text.新建), MsgBoxStyle.OkCancel + MsgBoxStyle.Critical + MsgBoxStyle.Question, Info(info_Text.警告)) = MsgBoxResult.Ok Then
             ConfigToolStripTextBox.Text = ""
             ConfigToolStripTextBox.Visible = False
@@ -489,6 +488,80 @@ Partial Public Class FrmMain
             TreeView1.SelectedNode = TreeView1.Nodes(0)
             Me.Text = My.Application.Info.ProductName & "-" & ContrConfig.Name & " V" & Application.ProductVersion
         End If
+    End Sub
+
+    Private Sub CMM365_4GTSM1_Click(sender As Object, e As EventArgs) Handles CMM365_4GTSM1.Click, CMM365_4GTSM2.Click
+        If MsgBox(Info(info_Text.新建), MsgBoxStyle.OkCancel + MsgBoxStyle.Critical + MsgBoxStyle.Question, Info(info_Text.警告)) = MsgBoxResult.Ok Then
+            ConfigToolStripTextBox.Text = ""
+            ConfigToolStripTextBox.Visible = False
+            ConfigToolStripLabel.Visible = False
+            SetCOMVisible(False)
+
+            If fr IsNot Nothing Then fr.Close()
+
+            ContrConfig = New CMM365_4G(ContrNames(14))
+
+            ContrConfig.InitConfigs()
+            ContrConfig.LoadTree(TreeView1)
+
+            TreeView1.SelectedNode = TreeView1.Nodes(0)
+            Me.Text = My.Application.Info.ProductName & "-" & ContrConfig.Name & " V" & Application.ProductVersion
+        End If
+    End Sub
+
+    Private Sub CMM3664GSCGCRFToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CMM3664GSCGCRFToolStripMenuItem.Click, CMM3664GSCGCRFToolStripMenuItem1.Click
+        If MsgBox(Info(info_Text.新建), MsgBoxStyle.OkCancel + MsgBoxStyle.Critical + MsgBoxStyle.Question, Info(info_Text.警告)) = MsgBoxResult.Ok Then
+            ConfigToolStripTextBox.Text = ""
+            ConfigToolStripTextBox.Visible = False
+            ConfigToolStripLabel.Visible = False
+            SetCOMVisible(False)
+
+            If fr IsNot Nothing Then fr.Close()
+
+            ContrConfig = New CMM366B_4G_DORMENIA_RF(ContrNames(15))
+
+            ContrConfig.InitConfigs()
+            ContrConfig.LoadTree(TreeView1)
+
+            TreeView1.SelectedNode = TreeView1.Nodes(0)
+            Me.Text = My.Application.Info.ProductName & "-" & ContrConfig.Name & " V" & Application.ProductVersion
+        End If
+    End Sub
+
+    Private Sub CMM3764GToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CMM3764GToolStripMenuItem.Click, CMM3764GToolStripMenuItem1.Click
+        If MsgBox(Info(info_Text.新建), MsgBoxStyle.OkCancel + MsgBoxStyle.Critical + MsgBoxStyle.Question, Info(info_Text.警告)) = MsgBoxResult.Ok Then
+            ConfigToolStripTextBox.Text = ""
+            ConfigToolStripTextBox.Visible = False
+            ConfigToolStripLabel.Visible = False
+            SetCOMVisible(False)
+
+            If fr IsNot Nothing Then fr.Close()
+
+            ContrConfig = New CMM376_4G(ContrNames(16))
+
+            ContrConfig.InitConfigs()
+            ContrConfig.LoadTree(TreeView1)
+
+            TreeView1.SelectedNode = TreeView1.Nodes(0)
+            Me.Text = My.Application.Info.ProductName & "-" & ContrConfig.Name & " V" & Application.ProductVersion
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Shows or hides the status strip's warnings, which belong to the module last connected.
+    ''' </summary>
+    Private Sub SetCOMVisible(_Visible As Boolean)
+        Warn1.Visible = _Visible
+        Warn2.Visible = _Visible
+    End Sub
+
+    ''' <summary>
+    ''' Under Mono a maximized MDI child that also sizes itself to its content never finishes its
+    ''' layout, and the whole window stays unpainted. A maximized page takes the page area's size
+    ''' anyway, so each page drops AutoSize as it joins the page area.
+    ''' </summary>
+    Private Sub MdiClient_ControlAdded(sender As Object, e As ControlEventArgs)
+        e.Control.AutoSize = False
     End Sub
 
 End Class

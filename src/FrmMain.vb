@@ -12,7 +12,7 @@ Partial Public Class FrmMain
     Friend WithEvents CMM3764GToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripStatusLabel3 As System.Windows.Forms.ToolStripStatusLabel
 
-    Dim AdjustNode As TreeNode
+    Dim AdjustNode As New TreeNode
 
     Private Sub NewContr()
         If MsgBox(Common.Info(Info_Text.新建), MsgBoxStyle.OkCancel + MsgBoxStyle.Exclamation, Common.Info(Info_Text.警告)) = MsgBoxResult.Ok Then
@@ -77,7 +77,7 @@ Partial Public Class FrmMain
     Private Sub FrmMain_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
     End Sub
 
-    Private Sub FrmMain_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub FrmMain_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' SaveConfig runs before the prompt, so settings are saved even when the user cancels
         ' closing.
         SaveConfig()
@@ -89,14 +89,15 @@ Partial Public Class FrmMain
         End If
 
     End Sub
-    Private Sub FrmMain_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub FrmMain_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.F1 Then
             IndexToolStripMenuItem_Click(sender, e)
         End If
     End Sub
 
 
-    Private Sub FrmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FrmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+        AddHandler Controls.OfType(Of MdiClient).First().ControlAdded, AddressOf MdiClient_ControlAdded
         SysInit()
         Dim Index As Integer = 0
         ' Fills the address list with exactly the allowed range, 1 to 254.

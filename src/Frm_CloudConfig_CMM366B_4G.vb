@@ -4,12 +4,12 @@ Public Class Frm_CloudConfig_CMM366B_4G
         ComboBox1.Items.Clear()
         ComboBox2.Items.Clear()
         If LanguageSoft = Language.简体中文 Then
-            ComboBox1.Items.AddRange(ModuleType_C)
-            ComboBox2.Items.AddRange(ACSystem_C)
+            ComboBox1.Items.AddRange(Para_CMM366_4G.ModuleType_C)
+            ComboBox2.Items.AddRange(Para_CMM366_4G.ACSystem_C)
             Me.Text = "机组信息"
         Else
-            ComboBox1.Items.AddRange(ModuleType_E)
-            ComboBox2.Items.AddRange(ACSystem_E)
+            ComboBox1.Items.AddRange(Para_CMM366_4G.ModuleType_E)
+            ComboBox2.Items.AddRange(Para_CMM366_4G.ACSystem_E)
             Me.Text = "Generator Info"
         End If
         ' Must run after the items are added, since setting SelectedIndex on an empty list throws;

@@ -354,7 +354,7 @@ Partial Public Class Frm_Cloud_CMM365_2G
             Label25.Text = "安装时间"
 
 
-            NorleNixToolStripMenu.Text = "众智"
+            SmartGenToolStripMenu.Text = "众智"
             DeepSeaToolStripMenu.Text = "深海"
             ComApToolStripMenu.Text = "科迈"
             凯讯ToolStripMenuItem.Text = "凯讯"
@@ -398,7 +398,7 @@ Partial Public Class Frm_Cloud_CMM365_2G
             Label25.Text = "Installation Date"
 
 
-            NorleNixToolStripMenu.Text = "NorleNix"
+            SmartGenToolStripMenu.Text = "NorleNix"
             DeepSeaToolStripMenu.Text = "DEEP SEA"
             ComApToolStripMenu.Text = "ComAp"
             凯讯ToolStripMenuItem.Text = "HARSEN"
@@ -425,9 +425,9 @@ Partial Public Class Frm_Cloud_CMM365_2G
     Private Sub Frm_Cloud_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
         If Me.Visible = True Then
             Select Case ReadWriteFlag
-                Case _ReadWriteFlag.读取
+                Case _ReadWriteFlag.读配置
                     ReadValue()
-                Case _ReadWriteFlag.写入
+                Case _ReadWriteFlag.写配置
                     Writevalue()
             End Select
         End If

@@ -113,9 +113,9 @@ Public Class Frm_Cloud_CMM365_4G
         ' VisibleChanged also fires on hide; only a shown form reads or writes.
         If Me.Visible = False Then Exit Sub
         Select Case ReadWriteFlag
-            Case _ReadWriteFlag.读取参数命令
+            Case _ReadWriteFlag.读配置
                 Call ReadValue()
-            Case _ReadWriteFlag.写入参数命令
+            Case _ReadWriteFlag.写配置
                 Call WriteValue()
         End Select
     End Sub

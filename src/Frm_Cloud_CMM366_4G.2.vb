@@ -30,15 +30,15 @@ Partial Public Class Frm_Cloud_CMM366_4G
         cboContrType.Items.Clear()
 
         If LanguageSoft = Language.简体中文 Then
-            cboComPort.Items.AddRange(ComPort_C)
-            cboBit.Items.AddRange(Bit_C)
+            cboComPort.Items.AddRange(Para_CMM366_4G.ComPort_C)
+            cboBit.Items.AddRange(Para_CMM366_4G.Bit_C)
 
             ComboBox1.Items.AddRange(UTC_C)
             ComboBox2.Items.AddRange(EthernetType_C)
             ComboBox3.Items.AddRange(LinkSet_C)
         Else
-            cboComPort.Items.AddRange(ComPort_E)
-            cboBit.Items.AddRange(Bit_E)
+            cboComPort.Items.AddRange(Para_CMM366_4G.ComPort_E)
+            cboBit.Items.AddRange(Para_CMM366_4G.Bit_E)
 
             ComboBox1.Items.AddRange(UTC_E)
             ComboBox2.Items.AddRange(EthernetType_E)
@@ -331,7 +331,7 @@ Partial Public Class Frm_Cloud_CMM366_4G
             Label23.Text = "调试人员名称"
             Label24.Text = "联系电话"
             Label25.Text = "安装时间"
-            NorleNixToolStripMenu.Text = "众智"
+            SmartGenToolStripMenu.Text = "众智"
             DeepSeaToolStripMenu.Text = "深海"
             ComApToolStripMenu.Text = "科迈"
             凯讯ToolStripMenuItem.Text = "凯讯"
@@ -361,7 +361,7 @@ Partial Public Class Frm_Cloud_CMM366_4G
             Label23.Text = "Debugger Name"
             Label24.Text = "Phone Number"
             Label25.Text = "Installation Date"
-            NorleNixToolStripMenu.Text = "NorleNix"
+            SmartGenToolStripMenu.Text = "NorleNix"
             DeepSeaToolStripMenu.Text = "DEEP SEA"
             ComApToolStripMenu.Text = "ComAp"
             凯讯ToolStripMenuItem.Text = "HARSEN"
@@ -387,9 +387,9 @@ Partial Public Class Frm_Cloud_CMM366_4G
     Private Sub Frm_Cloud_VisibleChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Me.VisibleChanged
         If Not Me.Visible Then Exit Sub
         Select Case ReadWriteFlag
-            Case _ReadWriteFlag.读取参数
+            Case _ReadWriteFlag.读配置
                 ReadValue()
-            Case _ReadWriteFlag.写入参数
+            Case _ReadWriteFlag.写配置
                 Writevalue()
         End Select
     End Sub

@@ -411,14 +411,14 @@ Partial Public Class Frm_Cloud_CMM366_DORMENIA_RF
     Private Sub Frm_Cloud_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
         If Me.Visible Then
 
-            ' 读取 reloads the controls from the configuration, 写入 stores them, and 自动设置 leaves both
+            ' 读配置 reloads the controls from the configuration, 写配置 stores them, and 更换型号 leaves both
             ' untouched.
             Select Case ReadWriteFlag
-                Case _ReadWriteFlag.自动设置
+                Case _ReadWriteFlag.更换型号
 
-                Case _ReadWriteFlag.读取
+                Case _ReadWriteFlag.读配置
                     ReadValue()
-                Case _ReadWriteFlag.写入
+                Case _ReadWriteFlag.写配置
                     Writevalue()
             End Select
         End If

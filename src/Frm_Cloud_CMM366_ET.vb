@@ -295,7 +295,7 @@ Partial Public Class Frm_Cloud_CMM366_ET
             Label24.Text = "联系电话"
             Label25.Text = "安装时间"
             EditConfig_2.CName = "实时数据上传间隔"
-            NorleNixToolStripMenu.Text = "garletec"
+            SmartGenToolStripMenu.Text = "garletec"
             DeepSeaToolStripMenu.Text = "深海"
             ComApToolStripMenu.Text = "科迈"
             凯讯ToolStripMenuItem.Text = "凯讯"
@@ -324,7 +324,7 @@ Partial Public Class Frm_Cloud_CMM366_ET
             Label23.Text = "Debugger Name"
             Label24.Text = "Phone Number"
             Label25.Text = "Installation Date"
-            NorleNixToolStripMenu.Text = "NorleNix"
+            SmartGenToolStripMenu.Text = "NorleNix"
             DeepSeaToolStripMenu.Text = "DEEP SEA"
             ComApToolStripMenu.Text = "ComAp"
             凯讯ToolStripMenuItem.Text = "HARSEN"
@@ -347,9 +347,9 @@ Partial Public Class Frm_Cloud_CMM366_ET
     Private Sub Frm_Cloud_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
         If Visible Then
             Select Case ReadWriteFlag
-                Case _ReadWriteFlag.讯取用户值
+                Case _ReadWriteFlag.读配置
                     ReadValue()
-                Case _ReadWriteFlag.写入用户值
+                Case _ReadWriteFlag.写配置
                     Writevalue()
             End Select
         End If

@@ -323,7 +323,7 @@ Partial Public Class Frm_Cloud_CMM366_WiFi
             Me.EditConfig_2.CName = "实时数据上传间隔"
 
             'TC模块型号
-            Me.NorleNixToolStripMenu.Text = "星辰"
+            Me.SmartGenToolStripMenu.Text = "星辰"
             Me.DeepSeaToolStripMenu.Text = "深海"
             Me.ComApToolStripMenu.Text = "科迈"
             Me.凯讯ToolStripMenuItem.Text = "凯讯"
@@ -351,7 +351,7 @@ Partial Public Class Frm_Cloud_CMM366_WiFi
             Me.Label24.Text = "Phone Number"
             Me.Label25.Text = "Installation Date"
             'TC模块型号
-            Me.NorleNixToolStripMenu.Text = "NorleNix"
+            Me.SmartGenToolStripMenu.Text = "NorleNix"
             Me.DeepSeaToolStripMenu.Text = "DEEP SEA"
             Me.ComApToolStripMenu.Text = "ComAp"
             Me.凯讯ToolStripMenuItem.Text = "HARSEN"
@@ -382,9 +382,9 @@ Partial Public Class Frm_Cloud_CMM366_WiFi
     Private Sub Frm_Cloud_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
         If Me.Visible = True Then
             Select Case ReadWriteFlag
-                Case _ReadWriteFlag.读取配置
+                Case _ReadWriteFlag.读配置
                     ReadValue()
-                Case _ReadWriteFlag.写入配置
+                Case _ReadWriteFlag.写配置
                     Writevalue()
                 Case _ReadWriteFlag.更换型号
 

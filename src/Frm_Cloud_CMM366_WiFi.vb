@@ -34,7 +34,7 @@ Partial Public Class Frm_Cloud_CMM366_WiFi
     Friend WithEvents HGM8X00ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents HGM6X00ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
-    Friend WithEvents NorleNixToolStripMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SmartGenToolStripMenu As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents DeepSeaToolStripMenu As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents DSE7110MKIIToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents DSE7120MKIIToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

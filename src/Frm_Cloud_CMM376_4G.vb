@@ -309,7 +309,7 @@ Partial Public Class Frm_Cloud_CMM376_4G
             Label24.Text = "联系电话"
             Label25.Text = "安装时间"
 
-            NorleNixToolStripMenu.Text = "garletec"
+            SmartGenToolStripMenu.Text = "garletec"
             DeepSeaToolStripMenu.Text = "深海"
             ComApToolStripMenu.Text = "科迈"
             凯讯ToolStripMenuItem.Text = "凯讯"
@@ -343,7 +343,7 @@ Partial Public Class Frm_Cloud_CMM376_4G
             Label24.Text = "Phone Number"
             Label25.Text = "Installation Date"
 
-            NorleNixToolStripMenu.Text = "NorleNix"
+            SmartGenToolStripMenu.Text = "NorleNix"
             DeepSeaToolStripMenu.Text = "DEEP SEA"
             ComApToolStripMenu.Text = "ComAp"
             凯讯ToolStripMenuItem.Text = "HARSEN"
@@ -372,10 +372,10 @@ Partial Public Class Frm_Cloud_CMM376_4G
         End If
         Select Case ReadWriteFlag
 
-            Case _ReadWriteFlag.读取
+            Case _ReadWriteFlag.读配置
                 ReadValue()
 
-            Case _ReadWriteFlag.写入
+            Case _ReadWriteFlag.写配置
                 Writevalue()
         End Select
     End Sub

@@ -139,9 +139,9 @@ Public Class Frm_IP
     Private Sub Frm_IP_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
         If Me.Visible Then
             Select Case ReadWriteFlag
-                Case _ReadWriteFlag.读
+                Case _ReadWriteFlag.读配置
                     ReadValue()
-                Case _ReadWriteFlag.写
+                Case _ReadWriteFlag.写配置
                     WriteValue()
             End Select
         End If

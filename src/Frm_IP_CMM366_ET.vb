@@ -127,9 +127,9 @@ Public Class Frm_IP_CMM366_ET
             ' Each time the form is shown, the global flag decides whether fields are refreshed
             ' from the configuration or pushed into it; other flag values do nothing.
             Select Case Define.ReadWriteFlag
-                Case Define._ReadWriteFlag.Read
+                Case Define._ReadWriteFlag.读配置
                     ReadValue()
-                Case Define._ReadWriteFlag.Write
+                Case Define._ReadWriteFlag.写配置
                     WriteValue()
             End Select
         End If

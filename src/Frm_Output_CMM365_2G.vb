@@ -83,9 +83,9 @@ Public Class Frm_Output_CMM365_2G
     Private Sub Frm_Output_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
         If Me.Visible = True Then
             Select Case ReadWriteFlag
-                Case _ReadWriteFlag.读取数据
+                Case _ReadWriteFlag.读配置
                     ReadValue()
-                Case _ReadWriteFlag.写入数据
+                Case _ReadWriteFlag.写配置
                     WriteValue()
             End Select
         End If

@@ -90,9 +90,9 @@ Public Class Frm_Output_CMM366_4G
         '装载时才设置参数
         If Me.Visible Then
             Select Case Define.ReadWriteFlag
-                Case Define._ReadWriteFlag.读取
+                Case Define._ReadWriteFlag.读配置
                     ReadValue()
-                Case Define._ReadWriteFlag.设置
+                Case Define._ReadWriteFlag.写配置
                     WriteValue()
             End Select
         End If

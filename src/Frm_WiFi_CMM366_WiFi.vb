@@ -127,9 +127,9 @@ Public Class Frm_WiFi_CMM366_WiFi
         ' ContrConfig or written into it.
         If Me.Visible Then
             Select Case ReadWriteFlag
-                Case _ReadWriteFlag.读取
+                Case _ReadWriteFlag.读配置
                     ReadValue()
-                Case _ReadWriteFlag.写入
+                Case _ReadWriteFlag.写配置
                     WriteValue()
             End Select
         End If

@@ -1,0 +1,21 @@
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>The program as it starts: FrmMain through My.Application's main form.</summary>
+Public Class StartTests
+    <Fact>
+    Public Sub StartShowsTheSavedModelsTreeAndFirstPage()
+        CMMS.My.Settings.ModName = "CMM366-WIFI"
+        CMMS.My.Settings.Language = "1"
+        Dim Main As CMMS.FrmMain = CMMS.My.MyProject.Forms.FrmMain
+        Main.Show()
+        Application.DoEvents()
+
+        Assert.Equal("CMM366-WIFI", CMMS.Define.ContrConfig.Name)
+        Assert.Equal("Module", Main.TreeView1.Nodes(0).Text)
+        Assert.Contains(Main.TreeView1.Nodes(0).Nodes.Cast(Of TreeNode), Function(Node) Node.Name = "WiFi")
+        Assert.IsType(Of CMMS.Frm_GateWay_CMM366_WiFi)(CMMS.Define.fr)
+        Assert.True(CMMS.Define.fr.Visible)
+        Assert.Same(Main, CMMS.Define.fr.MdiParent)
+        Assert.True(Main.CMM366WiFiToolStripMenuItem.Checked)
+    End Sub
+End Class
