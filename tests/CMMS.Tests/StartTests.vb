@@ -6,6 +6,7 @@ Public Class StartTests
     Public Sub StartShowsTheSavedModelsTreeAndFirstPage()
         CMMS.My.Settings.ModName = "CMM366-WIFI"
         CMMS.My.Settings.Language = "1"
+        CMMS.My.MyProject.Forms.FrmMain = Nothing
         Dim Main As CMMS.FrmMain = CMMS.My.MyProject.Forms.FrmMain
         Main.Show()
         Application.DoEvents()

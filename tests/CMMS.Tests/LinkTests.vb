@@ -1,0 +1,83 @@
+''' <summary>The module link: connecting, reading and writing a configuration over USB.</summary>
+Public Class LinkTests
+    Private ReadOnly Main As CMMS.FrmMain = CMMS.My.MyProject.Forms.FrmMain
+
+    Private Sub ChooseModel(Item As ToolStripMenuItem)
+        Main.Show()
+        AnswerNext(DialogResult.OK)
+        Item.PerformClick()
+        CMMS.Define.FirstConnect = True
+        Main.PortToolStripComboBox.SelectedItem = "USB"
+    End Sub
+
+    Private Function Connected(Model As String) As Func(Of Boolean)
+        Return Function() CMMS.Define.ContrConfig.ModuleName = Model AndAlso Main.ReadToolStripButton.Enabled
+    End Function
+
+    <Fact>
+    Public Sub ConnectShowsTheModulesModelAndItsLights()
+        ChooseModel(Main.CMM3664GToolStripMenuItem)
+        CMMS.Define.LanguageSoft = CMMS.Define.Language.英文
+        Using Module_ As New StandIn("CMM366-4G", "--set 0=24", "--set 8=30")
+            StandIn.RunUntil(Connected("CMM366-4G"))
+            Assert.Equal("COM OK - CMM366-4G", Main.PicConnToolStripStatusLabel.Text)
+            Assert.Equal(24, CMMS.Define.RealTimeData(0))
+            Assert.True(Main.WriteToolStripButton.Enabled)
+        End Using
+        StandIn.RunUntil(Function() Not Main.ReadToolStripButton.Enabled)
+        Assert.Equal("COM Err", Main.PicConnToolStripStatusLabel.Text)
+    End Sub
+
+    <Fact>
+    Public Sub ReadSwitchesToTheModulesModelAndShowsItsValues()
+        ChooseModel(Main.CMM366WiFiToolStripMenuItem)
+        Using Module_ As New StandIn("CMM366-4G", "--set 1200=7", "--set 1100=16961")
+            StandIn.RunUntil(Connected("CMM366-4G"))
+            ReadConfiguration()
+            Assert.Equal("CMM366-4G", CMMS.Define.ContrConfig.Name)
+            Dim GPS = CMMS.Define.ContrConfig.BigConfigList.First(Function(Block) Block.Name = "GPS")
+            Assert.Equal(7US, GPS.ConfigList(0).IndataValue)
+            Assert.Equal(7, GPS.ConfigList(0).ModValue)
+            Assert.Contains(AllControls(CMMS.Define.fr), Function(Box) Box.Text = "AB")
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub WriteStoresTheEditedValuesInTheModule()
+        ChooseModel(Main.CMM3664GToolStripMenuItem)
+        Using Module_ As New StandIn("CMM366-4G")
+            StandIn.RunUntil(Connected("CMM366-4G"))
+            ReadConfiguration()
+            CMMS.Define.OperatePower = CMMS.Define.OperatePowers.用户
+            Dim GPS = CMMS.Define.ContrConfig.BigConfigList.First(Function(Block) Block.Name = "GPS")
+            GPS.ConfigList(2).IndataValue = 1234
+            AnswerNext(DialogResult.OK)
+            Main.WriteToolStripButton.PerformClick()
+            AnswerNext(DialogResult.OK)
+            StandIn.RunUntil(Function() Dialogs.Shown.Last().Contains(CMMS.Common.Info(CMMS.info_Text.模块配置写入完成)))
+            Assert.Contains("fun 6 start 1202", String.Join(vbLf, Module_.Lines))
+            Assert.True(CMMS.Common.ReadWriteData(1, 3, 1202, 1))
+            Assert.Equal(1234US, CMMS.Define.InData(0))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub WriteIsRefusedWhenTheModuleIsAnotherModel()
+        ChooseModel(Main.CMM366WiFiToolStripMenuItem)
+        CMMS.Define.ContrConfig.ModuleName = "CMM366-4G"
+        AnswerNext(DialogResult.OK)
+        Main.WriteToolStripButton.PerformClick()
+        Assert.Contains(CMMS.Common.Info(CMMS.info_Text.请选择正确的模块型号), Dialogs.Shown.Last())
+        Assert.False(CMMS.Define.ComCmd.WConfig)
+    End Sub
+
+    Private Sub ReadConfiguration()
+        AnswerNext(DialogResult.OK)
+        Main.ReadToolStripButton.PerformClick()
+        StandIn.RunUntil(Function() Dialogs.Shown.Last().Contains(CMMS.Common.Info(CMMS.info_Text.读取配置完成)))
+    End Sub
+
+    Private Shared Function AllControls(Parent As Control) As IEnumerable(Of Control)
+        Return Parent.Controls.Cast(Of Control).SelectMany(Function(Child) {Child}.Concat(AllControls(Child)))
+    End Function
+End Class
