@@ -211,7 +211,7 @@ Module Common
                     Case ContrNames(11)
                         ContrConfig = New CMM365_2G(ContrNames(11))
                     Case ContrNames(0)
-                        ContrConfig = New CMM366_4G(ContrNames(0))
+                        ContrConfig = New CMM366B_4G(ContrNames(0))
                     Case ContrNames(16)
                         ContrConfig = New CMM376_4G(ContrNames(16))
                     Case ContrNames(12)

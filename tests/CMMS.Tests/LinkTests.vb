@@ -10,8 +10,9 @@ Public Class LinkTests
         Main.PortToolStripComboBox.SelectedItem = "USB"
     End Sub
 
-    Private Function Connected(Model As String) As Func(Of Boolean)
-        Return Function() CMMS.Define.ContrConfig.ModuleName = Model AndAlso Main.ReadToolStripButton.Enabled
+    Private Function Connected(Module_ As StandIn, Model As String) As Func(Of Boolean)
+        Return Function() Module_.Lines.Any(Function(Line) Line.StartsWith("fun 3 start 0 ")) AndAlso
+            Main.PicConnToolStripStatusLabel.Text.EndsWith(" - " & Model) AndAlso Main.ReadToolStripButton.Enabled
     End Function
 
     <Fact>
@@ -19,7 +20,7 @@ Public Class LinkTests
         ChooseModel(Main.CMM3664GToolStripMenuItem)
         CMMS.Define.LanguageSoft = CMMS.Define.Language.英文
         Using Module_ As New StandIn("CMM366-4G", "--set 0=24", "--set 8=30")
-            StandIn.RunUntil(Connected("CMM366-4G"))
+            StandIn.RunUntil(Connected(Module_, "CMM366-4G"))
             Assert.Equal("COM OK - CMM366-4G", Main.PicConnToolStripStatusLabel.Text)
             Assert.Equal(24, CMMS.Define.RealTimeData(0))
             Assert.True(Main.WriteToolStripButton.Enabled)
@@ -32,7 +33,7 @@ Public Class LinkTests
     Public Sub ReadSwitchesToTheModulesModelAndShowsItsValues()
         ChooseModel(Main.CMM366WiFiToolStripMenuItem)
         Using Module_ As New StandIn("CMM366-4G", "--set 1200=7", "--set 1100=16961")
-            StandIn.RunUntil(Connected("CMM366-4G"))
+            StandIn.RunUntil(Connected(Module_, "CMM366-4G"))
             ReadConfiguration()
             Assert.Equal("CMM366-4G", CMMS.Define.ContrConfig.Name)
             Dim GPS = CMMS.Define.ContrConfig.BigConfigList.First(Function(Block) Block.Name = "GPS")
@@ -46,7 +47,7 @@ Public Class LinkTests
     Public Sub WriteStoresTheEditedValuesInTheModule()
         ChooseModel(Main.CMM3664GToolStripMenuItem)
         Using Module_ As New StandIn("CMM366-4G")
-            StandIn.RunUntil(Connected("CMM366-4G"))
+            StandIn.RunUntil(Connected(Module_, "CMM366-4G"))
             ReadConfiguration()
             CMMS.Define.OperatePower = CMMS.Define.OperatePowers.用户
             Dim GPS = CMMS.Define.ContrConfig.BigConfigList.First(Function(Block) Block.Name = "GPS")
