@@ -14,6 +14,16 @@ Namespace My
             End Get
         End Property
 
+        ''' <summary>
+        ''' Mono's settings provider writes a setting that was only read, never set, as empty; so each
+        ''' setting is set to its own value before it is saved.
+        ''' </summary>
+        Private Sub MySettings_SettingsSaving(sender As Object, e As Global.System.ComponentModel.CancelEventArgs) Handles Me.SettingsSaving
+            For Each Setting As Global.System.Configuration.SettingsProperty In Properties
+                Me(Setting.Name) = Me(Setting.Name)
+            Next
+        End Sub
+
         <Global.System.Configuration.UserScopedSettingAttribute(),
          Global.System.Configuration.DefaultSettingValueAttribute("CMM366-4G")>
         Public Property ModName() As String

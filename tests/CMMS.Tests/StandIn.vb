@@ -20,7 +20,8 @@ Public Class StandIn
         Dim Start As New ProcessStartInfo("mono", """" & Exe & """ --model " & Model & " --port " & Port & " " & String.Join(" ", Options)) With {
             .UseShellExecute = False, .RedirectStandardOutput = True}
         Module_ = Process.Start(Start)
-        Assert.Contains("listening", Module_.StandardOutput.ReadLine())
+        Do Until Module_.StandardOutput.ReadLine().Contains("listening")
+        Loop
         Dim Reader As New Threading.Thread(
             Sub()
                 Dim Line As String = Module_.StandardOutput.ReadLine()
