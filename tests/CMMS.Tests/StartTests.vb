@@ -6,7 +6,11 @@ Public Class StartTests
     Public Sub StartShowsTheSavedModelsTreeAndFirstPage()
         CMMS.My.Settings.ModName = "CMM366-WIFI"
         CMMS.My.Settings.Language = "1"
+        ' A new main window as at a start: the old one goes, with the handlers its Load joined to Main_Work.
         CMMS.My.MyProject.Forms.FrmMain = Nothing
+        For Each Handlers In {"Ev_MsgboxShowEvent", "Ev_ProgressBarShowEvent", "Ev_Set_fr_FromEvent"}
+            GetType(CMMS.Common).Assembly.GetType("CMMS.Main_Work").GetField(Handlers, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, Nothing)
+        Next
         Dim Main As CMMS.FrmMain = CMMS.My.MyProject.Forms.FrmMain
         Main.Show()
         Application.DoEvents()
