@@ -441,14 +441,14 @@ Partial Public Class Frm_Cloud_CMM365_2G
     ''' Typing is swallowed so the model can only come from the menu. This keeps Text and Tag in
     ''' step.
     ''' </summary>
-    Private Sub cboContrType_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cboContrType_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboContrType.KeyPress
         e.Handled = True
     End Sub
 
     ''' <summary>
     ''' MousePosition is in screen coordinates, which is what ContextMenuStrip.Show(x, y) expects.
     ''' </summary>
-    Private Sub cboContrType_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub cboContrType_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles cboContrType.MouseClick
         ContextMenuStrip1.Show(System.Windows.Forms.Control.MousePosition.X, _
             System.Windows.Forms.Control.MousePosition.Y)
 
@@ -460,23 +460,23 @@ Partial Public Class Frm_Cloud_CMM365_2G
     ''' Tag carries the numeric model code that Writevalue saves to register 3. Text is only for
     ''' display. The module-1 type entry is updated together with the choice.
     ''' </summary>
-    Private Sub ToolStripMenuHGM7XXX_DropDownItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs)
+    Private Sub ToolStripMenuHGM7XXX_DropDownItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles ToolStripMenuHGM6XXX.DropDownItemClicked, ToolStripMenuHGM7XXX.DropDownItemClicked, ToolStripMenuHGM4XX.DropDownItemClicked, HGM91XXToolStripMenuItem.DropDownItemClicked, HGM92XXToolStripMenuItem.DropDownItemClicked, HGM93XXToolStripMenuItem.DropDownItemClicked, HGM94XXToolStripMenuItem.DropDownItemClicked, HGM95XXToolStripMenuItem.DropDownItemClicked, HGM96XXToolStripMenuItem.DropDownItemClicked, HGM4XXXNToolStripMenuItem.DropDownItemClicked, DeepSeaToolStripMenu.DropDownItemClicked, ComApToolStripMenu.DropDownItemClicked
         cboContrType.Text = e.ClickedItem.Text
         cboContrType.Tag = e.ClickedItem.Tag
         SetModuleType(cboContrType.Text, ContrConfig.BigConfigList(6).ConfigList(Enum_CMM365_2G.Config_MoudleConfig.模块1模块类型))
     End Sub
 
-    Private Sub 其他ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub 其他ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 其他ToolStripMenuItem.Click
 
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' ShowDialog blocks until the config dialog is dismissed.
         Frm_CloudConfig_CMM365_2G.ShowDialog()
         Frm_CloudConfig_CMM365_2G.Close()
     End Sub
 
-    Private Sub 凯讯ToolStripMenuItem_DropDownItemClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs)
+    Private Sub 凯讯ToolStripMenuItem_DropDownItemClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles 凯讯ToolStripMenuItem.DropDownItemClicked
         cboContrType.Text = e.ClickedItem.Text
         cboContrType.Tag = e.ClickedItem.Tag
         SetModuleType(cboContrType.Text, ContrConfig.BigConfigList(6).ConfigList(Enum_CMM365_2G.Config_MoudleConfig.模块1模块类型))
@@ -485,7 +485,7 @@ Partial Public Class Frm_Cloud_CMM365_2G
     ''' <summary>
     ''' Manual port, baud and ID are only locked. Their values are still saved.
     ''' </summary>
-    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckedChanged
         cboComPort.Enabled = Not CheckBox1.Checked
         cboBit.Enabled = Not CheckBox1.Checked
         nudMoudleID.Enabled = Not CheckBox1.Checked
@@ -494,19 +494,19 @@ Partial Public Class Frm_Cloud_CMM365_2G
     ''' <summary>
     ''' Location fields are only locked when location is off. Their values are still saved.
     ''' </summary>
-    Private Sub chkGPS_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkGPS_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkGPS.CheckedChanged
         nudJD.Enabled = chkGPS.Checked
         nudWD.Enabled = chkGPS.Checked
         nudHB.Enabled = chkGPS.Checked
     End Sub
 
-    Private Sub 其他ToolStripMenuItem_DropDownItemClicked(ByVal seder As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs)
+    Private Sub 其他ToolStripMenuItem_DropDownItemClicked(ByVal seder As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles 其他ToolStripMenuItem.DropDownItemClicked
         cboContrType.Text = e.ClickedItem.Text
         cboContrType.Tag = e.ClickedItem.Tag
         SetModuleType(cboContrType.Text, ContrConfig.BigConfigList(6).ConfigList(Enum_CMM365_2G.Config_MoudleConfig.模块1模块类型))
     End Sub
 
-    Private Sub TCToolStripMenuItem_DropDownItemClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs)
+    Private Sub TCToolStripMenuItem_DropDownItemClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles TCToolStripMenuItem.DropDownItemClicked
         cboContrType.Text = e.ClickedItem.Text
         cboContrType.Tag = e.ClickedItem.Tag
         SetModuleType(cboContrType.Text, ContrConfig.BigConfigList(6).ConfigList(Enum_CMM365_2G.Config_MoudleConfig.模块1模块类型))

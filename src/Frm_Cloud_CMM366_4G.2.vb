@@ -398,27 +398,27 @@ Partial Public Class Frm_Cloud_CMM366_4G
 
     End Sub
 
-    Private Sub cboContrType_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub cboContrType_KeyPress(sender As Object, e As KeyPressEventArgs) Handles cboContrType.KeyPress
         ' Typing is blocked so that the controller type can change only through the menu, which
         ' always sets Text and Tag together.
         e.Handled = True
     End Sub
 
 
-    Private Sub cboContrType_MouseClick(sender As Object, e As MouseEventArgs)
+    Private Sub cboContrType_MouseClick(sender As Object, e As MouseEventArgs) Handles cboContrType.MouseClick
         ContextMenuStrip1.Show(MousePosition.X, MousePosition.Y)
     End Sub
 
-    Private Sub 其他ToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub 其他ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 其他ToolStripMenuItem.Click
 
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs)
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Frm_CloudConfig_CMM366_4G.ShowDialog()
         Frm_CloudConfig_CMM366_4G.Close()
     End Sub
 
-    Private Sub CheckBox1_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBox1_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox1.CheckedChanged
         ' When the port is found automatically, the manual port, baud and ID fields are disabled.
         ' Their values are still saved.
         cboComPort.Enabled = Not CheckBox1.Checked
@@ -426,7 +426,7 @@ Partial Public Class Frm_Cloud_CMM366_4G
         nudMoudleID.Enabled = Not CheckBox1.Checked
     End Sub
 
-    Private Sub chkGPS_CheckedChanged_1(sender As Object, e As EventArgs)
+    Private Sub chkGPS_CheckedChanged_1(sender As Object, e As EventArgs) Handles chkGPS.CheckedChanged
         ' When GPS supplies the position, manual longitude, latitude and altitude are disabled.
         ' Their stored values are kept.
         nudJD.Enabled = Not chkGPS.Checked
@@ -434,14 +434,14 @@ Partial Public Class Frm_Cloud_CMM366_4G
         nudHB.Enabled = Not chkGPS.Checked
     End Sub
 
-    Private Sub ToolStripMenuHGM7XXX_DropDownItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs)
+    Private Sub ToolStripMenuHGM7XXX_DropDownItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles ToolStripMenuHGM6XXX.DropDownItemClicked, ToolStripMenuHGM7XXX.DropDownItemClicked, ToolStripMenuHGM4XX.DropDownItemClicked, HGM91XXToolStripMenuItem.DropDownItemClicked, HGM92XXToolStripMenuItem.DropDownItemClicked, HGM93XXToolStripMenuItem.DropDownItemClicked, HGM94XXToolStripMenuItem.DropDownItemClicked, HGM95XXToolStripMenuItem.DropDownItemClicked, HGM96XXToolStripMenuItem.DropDownItemClicked, HGM4XXXNToolStripMenuItem.DropDownItemClicked, TCToolStripMenuItem.DropDownItemClicked, 其他ToolStripMenuItem.DropDownItemClicked, DeepSeaToolStripMenu.DropDownItemClicked, ComApToolStripMenu.DropDownItemClicked, 凯讯ToolStripMenuItem.DropDownItemClicked
         ' Text and Tag must be set as a pair, because Tag is what gets saved.
         cboContrType.Text = e.ClickedItem.Text
         cboContrType.Tag = e.ClickedItem.Tag
         SetModuleType(cboContrType.Text, ContrConfig.BigConfigList(7).ConfigList(Enum_CMM366_4G.Config_MoudleConfig.模块1模块类型))
     End Sub
 
-    Private Sub ToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ALC708ToolStripMenuItem1.Click
         cboContrType.Text = ALC708ToolStripMenuItem1.Text
         cboContrType.Tag = ALC708ToolStripMenuItem1.Tag
         SetModuleType(cboContrType.Text, ContrConfig.BigConfigList(7).ConfigList(Enum_CMM366_4G.Config_MoudleConfig.模块1模块类型))

@@ -1,8 +1,6 @@
 Partial Public Class Frm_Cloud_CMM366_DORMENIA_RF
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents NorleNixToolStripMenu As System.Windows.Forms.ToolStripMenuItem
-
     ''' <summary>
     ''' The screen is saved into the configuration on close, except when ReadWriteFlag is 更换型号.
     ''' </summary>
@@ -356,7 +354,7 @@ Partial Public Class Frm_Cloud_CMM366_DORMENIA_RF
             Label25.Text = "安装时间"
 
 
-            NorleNixToolStripMenu.Text = "garletec"
+            SmartGenToolStripMenu.Text = "garletec"
             DeepSeaToolStripMenu.Text = "深海"
             ComApToolStripMenu.Text = "科迈"
             凯讯ToolStripMenuItem.Text = "凯讯"
@@ -389,7 +387,7 @@ Partial Public Class Frm_Cloud_CMM366_DORMENIA_RF
             Label25.Text = "Installation Date"
 
 
-            NorleNixToolStripMenu.Text = "NorleNix"
+            SmartGenToolStripMenu.Text = "NorleNix"
             DeepSeaToolStripMenu.Text = "DEEP SEA"
             ComApToolStripMenu.Text = "ComAp"
             凯讯ToolStripMenuItem.Text = "HARSEN"
@@ -428,35 +426,35 @@ Partial Public Class Frm_Cloud_CMM366_DORMENIA_RF
 
     End Sub
 
-    Private Sub cboContrType_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cboContrType_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboContrType.KeyPress
         ' Typing is blocked so the type can only be chosen from the menu, which sets Text and Tag
         ' together.
         e.Handled = True
     End Sub
 
-    Private Sub cboContrType_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub cboContrType_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles cboContrType.MouseClick
 
         ContextMenuStrip1.Show(System.Windows.Forms.Control.MousePosition.X, System.Windows.Forms.Control.MousePosition.Y)
 
     End Sub
 
-    Private Sub 其他ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub 其他ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 其他ToolStripMenuItem.Click
 
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Frm_CloudConfig_CMM366B_4G.ShowDialog()
         Frm_CloudConfig_CMM366B_4G.Close()
     End Sub
 
-    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckedChanged
         ' With the port found automatically, the manual port, baud and ID fields are disabled.
         cboComPort.Enabled = Not CheckBox1.Checked
         cboBit.Enabled = Not CheckBox1.Checked
         nudMoudleID.Enabled = Not CheckBox1.Checked
     End Sub
 
-    Private Sub chkGPS_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkGPS_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkGPS.CheckedChanged
         ' With GPS supplying the position, longitude, latitude and altitude are not edited by
         ' hand.
         nudJD.Enabled = Not chkGPS.Checked
@@ -470,13 +468,13 @@ Partial Public Class Frm_Cloud_CMM366_DORMENIA_RF
     ''' The clicked item's Tag becomes the stored type code. The module-1 type entry in block 7 is
     ''' updated to match.
     ''' </summary>
-    Private Sub ToolStripMenuHGM7XXX_DropDownItemClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles HGM4XXXNToolStripMenuItem.DropDownItemClicked
+    Private Sub ToolStripMenuHGM7XXX_DropDownItemClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles HGM4XXXNToolStripMenuItem.DropDownItemClicked, ToolStripMenuHGM6XXX.DropDownItemClicked, ToolStripMenuHGM7XXX.DropDownItemClicked, ToolStripMenuHGM4XX.DropDownItemClicked, HGM91XXToolStripMenuItem.DropDownItemClicked, HGM92XXToolStripMenuItem.DropDownItemClicked, HGM93XXToolStripMenuItem.DropDownItemClicked, HGM94XXToolStripMenuItem.DropDownItemClicked, HGM95XXToolStripMenuItem.DropDownItemClicked, HGM96XXToolStripMenuItem.DropDownItemClicked, TCToolStripMenuItem.DropDownItemClicked, 其他ToolStripMenuItem.DropDownItemClicked, DeepSeaToolStripMenu.DropDownItemClicked, ComApToolStripMenu.DropDownItemClicked, 凯讯ToolStripMenuItem.DropDownItemClicked
         cboContrType.Text = e.ClickedItem.Text
         cboContrType.Tag = e.ClickedItem.Tag
 
         SetModuleType(cboContrType.Text, ContrConfig.BigConfigList(7).ConfigList(Enum_CMM366_4G.Config_MoudleConfig.模块1模块类型))
     End Sub
-    Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ALC708ToolStripMenuItem1.Click
         cboContrType.Text = ALC708ToolStripMenuItem1.Text
         cboContrType.Tag = ALC708ToolStripMenuItem1.Tag
         SetModuleType(cboContrType.Text, ContrConfig.BigConfigList(7).ConfigList(Enum_CMM366_4G.Config_MoudleConfig.模块1模块类型))

@@ -359,7 +359,7 @@ Partial Public Class Frm_Cloud_CMM366_ET
     ''' <summary>
     ''' The coordinate and altitude inputs are editable only while location info is on.
     ''' </summary>
-    Private Sub chkGPS_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkGPS_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkGPS.CheckedChanged
         nudJD.Enabled = chkGPS.Checked
         nudWD.Enabled = chkGPS.Checked
         nudHB.Enabled = chkGPS.Checked
@@ -370,11 +370,11 @@ Partial Public Class Frm_Cloud_CMM366_ET
     ''' Typing is blocked so the model can only be set from the menu. This keeps Text and the saved
     ''' Tag code in step.
     ''' </summary>
-    Private Sub cboContrType_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cboContrType_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboContrType.KeyPress
         e.Handled = True
     End Sub
 
-    Private Sub cboContrType_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub cboContrType_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles cboContrType.MouseClick
         ContextMenuStrip1.Show(MousePosition.X, MousePosition.Y)
     End Sub
 
@@ -383,23 +383,23 @@ Partial Public Class Frm_Cloud_CMM366_ET
     ''' Text and Tag must be set together. Tag is the code Writevalue stores, and Text is only what
     ''' is shown.
     ''' </summary>
-    Private Sub ToolStripMenuHGM7XXX_DropDownItemClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs)
+    Private Sub ToolStripMenuHGM7XXX_DropDownItemClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles ToolStripMenuHGM6XXX.DropDownItemClicked, ToolStripMenuHGM7XXX.DropDownItemClicked, ToolStripMenuHGM4XX.DropDownItemClicked, HGM91XXToolStripMenuItem.DropDownItemClicked, HGM92XXToolStripMenuItem.DropDownItemClicked, HGM93XXToolStripMenuItem.DropDownItemClicked, HGM94XXToolStripMenuItem.DropDownItemClicked, HGM95XXToolStripMenuItem.DropDownItemClicked, HGM96XXToolStripMenuItem.DropDownItemClicked, HGM4XXXNToolStripMenuItem.DropDownItemClicked, DeepSeaToolStripMenu.DropDownItemClicked, ComApToolStripMenu.DropDownItemClicked
         cboContrType.Text = e.ClickedItem.Text
         cboContrType.Tag = e.ClickedItem.Tag
         SetModuleType(cboContrType.Text, ContrConfig.BigConfigList(6).ConfigList(Enum_CMM366_ET.Config_MoudleConfig.模块1模块类型))
     End Sub
 
-    Private Sub 其他ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub 其他ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 其他ToolStripMenuItem.Click
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' ShowDialog blocks until the config dialog is dismissed. The following Close releases the
         ' default instance.
         Frm_CloudConfig_CMM366_ET.ShowDialog()
         Frm_CloudConfig_CMM366_ET.Close()
     End Sub
 
-    Private Sub 凯讯ToolStripMenuItem_DropDownItemClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs)
+    Private Sub 凯讯ToolStripMenuItem_DropDownItemClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles 凯讯ToolStripMenuItem.DropDownItemClicked
         cboContrType.Text = e.ClickedItem.Text
         cboContrType.Tag = e.ClickedItem.Tag
         SetModuleType(cboContrType.Text, ContrConfig.BigConfigList(6).ConfigList(Enum_CMM366_ET.Config_MoudleConfig.模块1模块类型))
@@ -409,25 +409,25 @@ Partial Public Class Frm_Cloud_CMM366_ET
     ''' <summary>
     ''' With automatic port detection on, manual port, baud rate and module ID are disabled.
     ''' </summary>
-    Private Sub CheckBox1_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox1_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckedChanged
         cboComPort.Enabled = Not CheckBox1.Checked
         cboBit.Enabled = Not CheckBox1.Checked
         nudMoudleID.Enabled = Not CheckBox1.Checked
     End Sub
 
-    Private Sub 其他ToolStripMenuItem_DropDownItemClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs)
+    Private Sub 其他ToolStripMenuItem_DropDownItemClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles 其他ToolStripMenuItem.DropDownItemClicked
         cboContrType.Text = e.ClickedItem.Text
         cboContrType.Tag = e.ClickedItem.Tag
         SetModuleType(cboContrType.Text, ContrConfig.BigConfigList(6).ConfigList(Enum_CMM366_ET.Config_MoudleConfig.模块1模块类型))
     End Sub
 
-    Private Sub TCToolStripMenuItem_DropDownItemClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs)
+    Private Sub TCToolStripMenuItem_DropDownItemClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles TCToolStripMenuItem.DropDownItemClicked
         cboContrType.Text = e.ClickedItem.Text
         cboContrType.Tag = e.ClickedItem.Tag
         SetModuleType(cboContrType.Text, ContrConfig.BigConfigList(6).ConfigList(Enum_CMM366_ET.Config_MoudleConfig.模块1模块类型))
     End Sub
 
-    Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem1.Click
         cboContrType.Text = ToolStripMenuItem1.Text
         cboContrType.Tag = ToolStripMenuItem1.Tag
         SetModuleType(cboContrType.Text, ContrConfig.BigConfigList(6).ConfigList(Enum_CMM366_ET.Config_MoudleConfig.模块1模块类型))

@@ -396,7 +396,7 @@ Partial Public Class Frm_Cloud_CMM366_WiFi
 
     End Sub
 
-    Private Sub chkGPS_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkGPS_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkGPS.CheckedChanged
         ' Disabling only locks the fields. Their values are still written back by Writevalue().
         nudJD.Enabled = chkGPS.Checked
         nudWD.Enabled = chkGPS.Checked
@@ -404,17 +404,17 @@ Partial Public Class Frm_Cloud_CMM366_WiFi
 
     End Sub
 
-    Private Sub cboContrType_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cboContrType_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboContrType.KeyPress
         ' Typing is swallowed so the type can only be chosen from the menu. This keeps Tag and
         ' Text in step.
         e.Handled = True
     End Sub
-    Private Sub cboContrType_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub cboContrType_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles cboContrType.MouseClick
         ' The menu opens at the cursor, in screen coordinates.
         Me.ContextMenuStrip1.Show(Control.MousePosition.X, Control.MousePosition.Y)
     End Sub
 
-    Private Sub ToolStripMenuHGM7XXX_DropDownItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs)
+    Private Sub ToolStripMenuHGM7XXX_DropDownItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles ToolStripMenuHGM6XXX.DropDownItemClicked, ToolStripMenuHGM7XXX.DropDownItemClicked, ToolStripMenuHGM4XX.DropDownItemClicked, HGM91XXToolStripMenuItem.DropDownItemClicked, HGM92XXToolStripMenuItem.DropDownItemClicked, HGM93XXToolStripMenuItem.DropDownItemClicked, HGM94XXToolStripMenuItem.DropDownItemClicked, HGM95XXToolStripMenuItem.DropDownItemClicked, HGM96XXToolStripMenuItem.DropDownItemClicked, HGM4XXXNToolStripMenuItem.DropDownItemClicked, DeepSeaToolStripMenu.DropDownItemClicked, ComApToolStripMenu.DropDownItemClicked
 
         ' The menu item's Tag carries the type code that is later saved.
         cboContrType.Text = e.ClickedItem.Text
@@ -424,21 +424,21 @@ Partial Public Class Frm_Cloud_CMM366_WiFi
 
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Frm_CloudConfig_CMM366_WiFi.ShowDialog()
         Frm_CloudConfig_CMM366_WiFi.Close()
 
     End Sub
 
 
-    Private Sub 凯讯ToolStripMenuItem_DropDownItemClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs)
+    Private Sub 凯讯ToolStripMenuItem_DropDownItemClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles 凯讯ToolStripMenuItem.DropDownItemClicked
         cboContrType.Text = e.ClickedItem.Text
         cboContrType.Tag = e.ClickedItem.Tag
         SetModuleType(cboContrType.Text, Define.ContrConfig.BigConfigList(6).ConfigList(Enum_CMM366_WiFi.Config_MoudleConfig.模块1模块类型))
 
     End Sub
 
-    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckedChanged
         ' With automatic port detection on, port, baud and ID are locked but still saved as they
         ' stand.
         cboComPort.Enabled = Not CheckBox1.Checked
@@ -446,18 +446,18 @@ Partial Public Class Frm_Cloud_CMM366_WiFi
         nudMoudleID.Enabled = Not CheckBox1.Checked
     End Sub
 
-    Private Sub 其他ToolStripMenuItem_DropDownItemClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs)
+    Private Sub 其他ToolStripMenuItem_DropDownItemClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles 其他ToolStripMenuItem.DropDownItemClicked
         cboContrType.Text = e.ClickedItem.Text
         cboContrType.Tag = e.ClickedItem.Tag
         SetModuleType(cboContrType.Text, ContrConfig.BigConfigList(6).ConfigList(Enum_CMM366_WiFi.Config_MoudleConfig.模块1模块类型))
     End Sub
-    Private Sub TCToolStripMenuItem_DropDownItemClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs)
+    Private Sub TCToolStripMenuItem_DropDownItemClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles TCToolStripMenuItem.DropDownItemClicked
         cboContrType.Text = e.ClickedItem.Text
         cboContrType.Tag = e.ClickedItem.Tag
         SetModuleType(cboContrType.Text, ContrConfig.BigConfigList(6).ConfigList(Enum_CMM366_WiFi.Config_MoudleConfig.模块1模块类型))
     End Sub
 
-    Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem1.Click
         cboContrType.Text = Me.ToolStripMenuItem1.Text
         cboContrType.Tag = Me.ToolStripMenuItem1.Tag
         SetModuleType(cboContrType.Text, ContrConfig.BigConfigList(6).ConfigList(Enum_CMM366_WiFi.Config_MoudleConfig.模块1模块类型))

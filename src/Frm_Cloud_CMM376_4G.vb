@@ -384,33 +384,33 @@ Partial Public Class Frm_Cloud_CMM376_4G
 
     End Sub
 
-    Private Sub cboContrType_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cboContrType_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboContrType.KeyPress
         ' Typing is blocked, so the type text and its Tag change only together through the menu.
         e.Handled = True
     End Sub
 
 
-    Private Sub cboContrType_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub cboContrType_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles cboContrType.MouseClick
         ContextMenuStrip1.Show(System.Windows.Forms.Control.MousePosition.X, System.Windows.Forms.Control.MousePosition.Y)
     End Sub
 
-    Private Sub 其他ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub 其他ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 其他ToolStripMenuItem.Click
 
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Frm_CloudConfig_CMM366B_4G.ShowDialog()
         Frm_CloudConfig_CMM366B_4G.Close()
     End Sub
 
-    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckedChanged
         ' With automatic port selected, manual port, baud and ID are locked.
         cboComPort.Enabled = Not CheckBox1.Checked
         cboBit.Enabled = Not CheckBox1.Checked
         nudMoudleID.Enabled = Not CheckBox1.Checked
     End Sub
 
-    Private Sub chkGPS_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkGPS_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkGPS.CheckedChanged
         ' With GPS selected, the position comes from the module, so manual coordinates are locked.
         nudJD.Enabled = Not chkGPS.Checked
         nudWD.Enabled = Not chkGPS.Checked
@@ -418,7 +418,7 @@ Partial Public Class Frm_Cloud_CMM376_4G
 
     End Sub
 
-    Private Sub ToolStripMenuHGM7XXX_DropDownItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles HGM4XXXNToolStripMenuItem.DropDownItemClicked
+    Private Sub ToolStripMenuHGM7XXX_DropDownItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles HGM4XXXNToolStripMenuItem.DropDownItemClicked, ToolStripMenuHGM6XXX.DropDownItemClicked, ToolStripMenuHGM7XXX.DropDownItemClicked, ToolStripMenuHGM4XX.DropDownItemClicked, HGM91XXToolStripMenuItem.DropDownItemClicked, HGM92XXToolStripMenuItem.DropDownItemClicked, HGM93XXToolStripMenuItem.DropDownItemClicked, HGM94XXToolStripMenuItem.DropDownItemClicked, HGM95XXToolStripMenuItem.DropDownItemClicked, HGM96XXToolStripMenuItem.DropDownItemClicked, TCToolStripMenuItem.DropDownItemClicked, 其他ToolStripMenuItem.DropDownItemClicked, DeepSeaToolStripMenu.DropDownItemClicked, ComApToolStripMenu.DropDownItemClicked, 凯讯ToolStripMenuItem.DropDownItemClicked
 
 
         cboContrType.Text = e.ClickedItem.Text
@@ -427,7 +427,7 @@ Partial Public Class Frm_Cloud_CMM376_4G
         SetModuleType(cboContrType.Text, ContrConfig.BigConfigList(4).ConfigList(Enum_CMM376_4G.Config_MoudleConfig.模块1模块类型))
     End Sub
 
-    Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ALC708ToolStripMenuItem1.Click
         cboContrType.Text = ALC708ToolStripMenuItem1.Text
         cboContrType.Tag = ALC708ToolStripMenuItem1.Tag
         SetModuleType(cboContrType.Text, ContrConfig.BigConfigList(4).ConfigList(Enum_CMM376_4G.Config_MoudleConfig.模块1模块类型))
