@@ -84,7 +84,7 @@ Public Class Frm_Calibrate_DateTime
             Dim X As Integer = (Boxes.Count \ RowsPerColumn) * 380 + 12
             Dim Y As Integer = (Boxes.Count Mod RowsPerColumn) * 28 + 6
             Dim Box As New NumericUpDown With {.Minimum = 0, .Maximum = 65535, .Width = 100, .Location = New Point(X + 250, Y)}
-            Panel1.Controls.Add(New Label With {.Text = Caption, .AutoSize = True, .Location = New Point(X, Y + 4)})
+            Panel1.Controls.Add(New Label With {.Text = Frm_ConfigPage.RowLabel(Caption), .AutoSize = True, .Location = New Point(X, Y + 4)})
             Panel1.Controls.Add(Box)
             Boxes.Add(Index, Box)
         Next

@@ -95,7 +95,7 @@ Public Class Frm_Monitor
         For Item As Integer = 0 To Rows.Count - 1
             Dim X As Integer = (Item \ RowsPerColumn) * 330 + 12
             Dim Y As Integer = (Item Mod RowsPerColumn) * 24 + 6
-            Panel1.Controls.Add(New Label With {.Text = Rows(Item).Name, .AutoSize = True, .Location = New Point(X, Y)})
+            Panel1.Controls.Add(New Label With {.Text = Frm_ConfigPage.RowLabel(Rows(Item).Name), .AutoSize = True, .Location = New Point(X, Y)})
             Rows(Item).Value.Location = New Point(X + 200, Y)
             Panel1.Controls.Add(Rows(Item).Value)
         Next
@@ -125,7 +125,10 @@ Public Class Frm_Monitor
         ShowValues()
     End Sub
 
-    ''' <summary>Row labels are the enums' member names; the frame takes the node's text.</summary>
+    ''' <summary>
+    ''' Row labels are the enums' member names, in English their Frm_ConfigPage.RowLabel, set as the
+    ''' rows are built; a change of language opens the page anew. The frame takes the node's text.
+    ''' </summary>
     Private Sub Linguister()
         If Text <> "" Then
             GroupBox1.Text = Text

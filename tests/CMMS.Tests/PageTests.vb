@@ -81,6 +81,17 @@ Public Class PageTests
         Assert.Equal(1US, Block("Output").ConfigList(0).IndataValue)
     End Sub
 
+    ''' <summary>After Language ▸ English the shared page then open and the monitoring page label their rows in English.</summary>
+    <Fact>
+    Public Sub TheSharedAndMonitoringPagesLabelTheirRowsInEnglish()
+        ChooseModel(Main.CMM3664GToolStripMenuItem)
+        Main.英文EnglishToolStripMenuItem.PerformClick()
+        Dim Labels = Function(Page As Form) Page.Controls(0).Controls(0).Controls.OfType(Of Label).Select(Function(Item) Item.Text)
+        Assert.Contains("Site Name", Labels(Assert.IsType(Of CMMS.Frm_GateWay_CMM366_4G)(CMMS.Define.fr)))
+        Assert.Contains("Module Voltage", Labels(Open(Of CMMS.Frm_Monitor)("模块监控")))
+        Main.简体中文CHSToolStripMenuItem.PerformClick()
+    End Sub
+
     ''' <summary>
     ''' The cloud pages of CMM366B-4G and of CMM366-4G-DORMENIA-RF open with no error and keep their
     ''' time zone; an error in a page's Load comes to Application.ThreadException.
