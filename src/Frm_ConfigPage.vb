@@ -160,7 +160,7 @@ Public Class Frm_ConfigPage
 
     ''' <summary>A row's label: the member name under 简体中文, its English label otherwise.</summary>
     Friend Shared Function RowLabel(Name As String) As String
-        If LanguageSoft = Language.简体中文 OrElse Not EnglishLabels.ContainsKey(Name) Then Return Name
+        If LanguageSoft = Language.简体中文 Then Return Name
         Return EnglishLabels(Name)
     End Function
 
