@@ -193,7 +193,7 @@ Public Class Frm_ConfigPage
             Dim Block As BigConfig = GetBlock()
             For Each Item As Row In Rows
                 If TypeOf Item.Box Is NumericUpDown Then
-                    Block.ConfigList(Item.Index).IndataValue = CUShort(CType(Item.Box, NumericUpDown).Value)
+                    Block.ConfigList(Item.Index).IndataValue = CUShort(Val(Item.Box.Text))
                 ElseIf Item.Box.Text <> ReadText(Block, Item) Then
                     If Item.Unicode Then
                         CharToUnicode(Block.ConfigList, Item.Count, Item.Index, Item.Box.Text)
