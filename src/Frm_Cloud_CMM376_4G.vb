@@ -122,7 +122,7 @@ Partial Public Class Frm_Cloud_CMM376_4G
             chkGPS.Checked = IIf(.ConfigList(4).IndataValue = 0, False, True)
             ' These clamps change the stored config, not just the display, so an out-of-range
             ' value is saved back corrected.
-            If .ConfigList(15).IndataValue >= Parameter.EthernetType_C.Length Then .ConfigList(15).IndataValue = Parameter.EthernetType_C.Length - 1
+            If .ConfigList(15).IndataValue >= Parameter.EthernetType1_C.Length Then .ConfigList(15).IndataValue = Parameter.EthernetType1_C.Length - 1
             If .ConfigList(16).IndataValue > 20 Then .ConfigList(16).IndataValue = 20
             ComboBox2.SelectedIndex = .ConfigList(15).IndataValue
             EditConfig_2.CValue = .ConfigList(16).IndataValue

@@ -107,6 +107,16 @@ Public Class PageTests
         Assert.Empty(Errors)
     End Sub
 
+    <Fact>
+    Public Sub TheCmm3764GCloudPageKeepsAStaticIp()
+        ChooseModel(Main.CMM3764GToolStripMenuItem)
+        Block("Cloud").ConfigList(15).IndataValue = 2
+        Dim Page = Open(Of CMMS.Frm_Cloud_CMM376_4G)("云服务器设置")
+        Assert.Equal(2, Page.ComboBox2.SelectedIndex)
+        Leave()
+        Assert.Equal(2US, Block("Cloud").ConfigList(15).IndataValue)
+    End Sub
+
     ''' <summary>Each maker's menu on a cloud page puts the chosen type, and its code, in the type box.</summary>
     <Fact>
     Public Sub EveryMakersMenuSetsTheControllerType()
