@@ -230,8 +230,7 @@ Partial Public Class Frm_Cloud_CMM366_ET
                 bt32.ConfigList(12).IndataValue = 0
             Case Else
                 ' The numeric offset is taken from characters 5 to 7 of the time zone text. For
-                ' example, "UTC+08:00" gives "08:", which Val reads as 8. The character at
-                ' position 4 is not part of the slice.
+                ' example, "(UTC-05:00)" gives "-05", which Val reads as -5.
                 bt32.ConfigList(12).IndataValue = Cuint16(Val(Mid(ComboBox1.Text, 5, 3)))
         End Select
         ' The list index is saved separately in word 13. That is what ReadValue uses to restore

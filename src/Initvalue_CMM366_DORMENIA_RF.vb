@@ -819,7 +819,7 @@ Public Class Initvalue_CMM366_DORMENIA_RF
         0,  '0x500A
         10,  '0x500B
         8,  '0x500C
-        37,  '0x500D
+        27,  '0x500D
         1,  '0x500E
         0,  '0x500F
         5,  '0x5010

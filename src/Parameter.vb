@@ -67,8 +67,8 @@ Module Parameter
 
     Public info_Text_E() As String = Para_CMM365_4G.info_Text_E.Concat({"This function is not supported!", "Records to read: ", ", about ", " min", "Upgrade completed!", "Upgrade failed!", "Please choose the model of the module!"}).ToArray()
 
-    ''' <summary>Time zones as "UTC+hh:mm"; the pages take the hours from characters 5 to 7.</summary>
-    Public UTC_C() As String = {"UTC-12:00", "UTC-11:00", "UTC-10:00", "UTC-09:30", "UTC-09:00", "UTC-08:00", "UTC-07:00", "UTC-06:00", "UTC-05:00", "UTC-04:00", "UTC-03:30", "UTC-03:00", "UTC-02:00", "UTC-01:00", "UTC+00:00", "UTC+01:00", "UTC+02:00", "UTC+03:00", "UTC+03:30", "UTC+04:00", "UTC+04:30", "UTC+05:00", "UTC+05:30", "UTC+05:45", "UTC+06:00", "UTC+06:30", "UTC+07:00", "UTC+08:00", "UTC+08:45", "UTC+09:00", "UTC+09:30", "UTC+10:00", "UTC+10:30", "UTC+11:00", "UTC+12:00", "UTC+12:45", "UTC+13:00", "UTC+14:00"}
+    ''' <summary>Time zones as "(UTC+hh:mm)"; the pages take the sign and hours from characters 5 to 7.</summary>
+    Public UTC_C() As String = {"(UTC-12:00)", "(UTC-11:00)", "(UTC-10:00)", "(UTC-09:30)", "(UTC-09:00)", "(UTC-08:00)", "(UTC-07:00)", "(UTC-06:00)", "(UTC-05:00)", "(UTC-04:00)", "(UTC-03:30)", "(UTC-03:00)", "(UTC-02:00)", "(UTC-01:00)", "(UTC+00:00)", "(UTC+01:00)", "(UTC+02:00)", "(UTC+03:00)", "(UTC+03:30)", "(UTC+04:00)", "(UTC+04:30)", "(UTC+05:00)", "(UTC+05:30)", "(UTC+05:45)", "(UTC+06:00)", "(UTC+06:30)", "(UTC+07:00)", "(UTC+08:00)", "(UTC+08:45)", "(UTC+09:00)", "(UTC+09:30)", "(UTC+10:00)", "(UTC+10:30)", "(UTC+11:00)", "(UTC+12:00)", "(UTC+12:45)", "(UTC+13:00)", "(UTC+14:00)"}
     Public UTC_E() As String = UTC_C
 
     Public EthernetType_C() As String = {"不使能", "使能"}

@@ -117,6 +117,20 @@ Public Class PageTests
         Assert.Equal(2US, Block("Cloud").ConfigList(15).IndataValue)
     End Sub
 
+    ''' <summary>A new configuration's time zone is UTC+08:00, offset 8; a zone west of UTC is stored negative.</summary>
+    <Fact>
+    Public Sub ANewConfigurationKeepsUtcPlus8AndAWestZoneNegative()
+        ChooseModel(Main.CMM3664GToolStripMenuItem)
+        Dim Page = Open(Of CMMS.Frm_Cloud_CMM366_4G)("云服务器设置")
+        Assert.Equal("(UTC+08:00)", Page.ComboBox1.Text)
+        Leave()
+        Assert.Equal(8US, Block("Cloud").ConfigList(12).IndataValue)
+        Page = Open(Of CMMS.Frm_Cloud_CMM366_4G)("云服务器设置")
+        Page.ComboBox1.SelectedItem = "(UTC-05:00)"
+        Leave()
+        Assert.Equal(-5S, CMMS.Common.Cint16(Block("Cloud").ConfigList(12).IndataValue))
+    End Sub
+
     ''' <summary>Each maker's menu on a cloud page puts the chosen type, and its code, in the type box.</summary>
     <Fact>
     Public Sub EveryMakersMenuSetsTheControllerType()
