@@ -158,7 +158,7 @@ Public Class Frm_WiFi_CMM366_WiFi
         JZDataBuf(0) = 1
         ' ModAddr goes in the upper 16 bits and 39 in the lower bits, sent with a one-word buffer
         ' holding 1.
-        ComCmd.WriteJZData = CUInt(ModAddr << 16) + 39
+        ComCmd.WriteJZData = (CUInt(ModAddr) << 16) + 39
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
@@ -247,7 +247,7 @@ Public Class Frm_WiFi_CMM366_WiFi
         JZDataBuf = New UShort(47) {}
         CharToUTF8(JZDataBuf, 16, 23, TextBox1.Text)
         CharToAscii(JZDataBuf, 32, 39, TextBox2.Text, 0)
-        ComCmd.WriteJZData = CUInt(ModAddr << 16) + 1000UI + 23
+        ComCmd.WriteJZData = (CUInt(ModAddr) << 16) + 1000UI + 23
         WorkNum = 5
     End Sub
 End Class

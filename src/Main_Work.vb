@@ -184,7 +184,7 @@ Module Main_Work
 
                     ' The completion message appears only for a write that starts at register 1023
                     ' of ModAddr.
-                    If ComCmd.WriteJZData = ((ModAddr << 16) + 1000UI + 23) Then
+                    If ComCmd.WriteJZData = ((CUInt(ModAddr) << 16) + 1000UI + 23) Then
                         RaiseEvent Ev_MsgboxShow(Common.Info(Info_Text.模块配置写入完成))
                     End If
                     ' Cleared whether the write succeeded or was refused, so each request runs at

@@ -72,6 +72,28 @@ Public Class LinkTests
         Assert.False(CMMS.Define.ComCmd.WConfig)
     End Sub
 
+    ''' <summary>The WiFi page writes the network name from register 1023 and asks for a scan at 39.</summary>
+    <Fact>
+    Public Sub TheWiFiPageWritesFromRegister1023AndScansAt39()
+        ChooseModel(Main.CMM366WiFiToolStripMenuItem)
+        Using Module_ As New StandIn("CMM366-WIFI")
+            StandIn.RunUntil(Connected(Module_, "CMM366-WIFI"))
+            CMMS.Define.OperatePower = CMMS.Define.OperatePowers.厂家
+            Main.TreeView1.SelectedNode = Main.TreeView1.Nodes.Find("WiFi", True).Single()
+            Dim Page = Assert.IsType(Of CMMS.Frm_WiFi_CMM366_WiFi)(CMMS.Define.fr)
+            StandIn.RunUntil(Function() Page.Button4.Enabled)
+            Page.TextBox1.Text = "AB"
+            Dim Answered As Integer = Dialogs.Shown.Count
+            AnswerNext(DialogResult.OK)
+            Page.Button4.PerformClick()
+            StandIn.RunUntil(Function() Dialogs.Shown.Count > Answered)
+            Assert.Contains(CMMS.Common.Info(CMMS.info_Text.模块配置写入完成), Dialogs.Shown.Last())
+            Assert.Equal("fun 6 start 1023 count 1 value 16961", Module_.Lines.First(Function(Line) Line.StartsWith("fun 6")))
+            Page.Button2.PerformClick()
+            StandIn.RunUntil(Function() Module_.Lines.Contains("fun 6 start 39 count 1 value 1"))
+        End Using
+    End Sub
+
     Private Sub ReadConfiguration()
         AnswerNext(DialogResult.OK)
         Main.ReadToolStripButton.PerformClick()
