@@ -448,7 +448,7 @@ Partial Public Class Frm_Cloud_CMM365_2G
     ''' <summary>
     ''' MousePosition is in screen coordinates, which is what ContextMenuStrip.Show(x, y) expects.
     ''' </summary>
-    Private Sub cboContrType_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles cboContrType.MouseClick
+    Private Sub cboContrType_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboContrType.Click
         ContextMenuStrip1.Show(System.Windows.Forms.Control.MousePosition.X, _
             System.Windows.Forms.Control.MousePosition.Y)
 

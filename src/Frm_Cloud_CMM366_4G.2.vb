@@ -405,7 +405,7 @@ Partial Public Class Frm_Cloud_CMM366_4G
     End Sub
 
 
-    Private Sub cboContrType_MouseClick(sender As Object, e As MouseEventArgs) Handles cboContrType.MouseClick
+    Private Sub cboContrType_Click(sender As Object, e As EventArgs) Handles cboContrType.Click
         ContextMenuStrip1.Show(MousePosition.X, MousePosition.Y)
     End Sub
 

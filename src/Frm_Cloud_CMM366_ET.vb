@@ -374,7 +374,7 @@ Partial Public Class Frm_Cloud_CMM366_ET
         e.Handled = True
     End Sub
 
-    Private Sub cboContrType_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles cboContrType.MouseClick
+    Private Sub cboContrType_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboContrType.Click
         ContextMenuStrip1.Show(MousePosition.X, MousePosition.Y)
     End Sub
 

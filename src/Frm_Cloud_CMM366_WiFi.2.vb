@@ -409,7 +409,7 @@ Partial Public Class Frm_Cloud_CMM366_WiFi
         ' Text in step.
         e.Handled = True
     End Sub
-    Private Sub cboContrType_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles cboContrType.MouseClick
+    Private Sub cboContrType_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboContrType.Click
         ' The menu opens at the cursor, in screen coordinates.
         Me.ContextMenuStrip1.Show(Control.MousePosition.X, Control.MousePosition.Y)
     End Sub
