@@ -20,7 +20,7 @@ Partial Public Class Frm_Cloud_CMM365_2G
         If ContrConfig.Name = ContrNames(11) Then
             EditConfig_1.Visible = False
             EditConfig_2.Visible = False
-            GroupBox1.Height = 190
+            GroupBox1.Height = 190 * CurrentAutoScaleDimensions.Height / 12
         End If
 
         Linguister()

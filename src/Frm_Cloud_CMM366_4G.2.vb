@@ -16,7 +16,7 @@ Partial Public Class Frm_Cloud_CMM366_4G
         If ContrConfig.Name = ContrNames(10) Then
             EditConfig_1.Visible = False
             EditConfig_2.Visible = False
-            GroupBox1.Height = 222
+            GroupBox1.Height = 222 * CurrentAutoScaleDimensions.Height / 12
         End If
 
         If ContrConfig.Name = ContrNames(12) Then

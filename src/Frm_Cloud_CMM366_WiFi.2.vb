@@ -19,7 +19,7 @@ Partial Public Class Frm_Cloud_CMM366_WiFi
         If ContrConfig.Name = ContrNames(9) Then
             EditConfig_1.Visible = False
             EditConfig_2.Visible = False
-            GroupBox1.Height = 222
+            GroupBox1.Height = 222 * CurrentAutoScaleDimensions.Height / 12
         End If
 
         Linguister()

@@ -18,7 +18,7 @@ Partial Public Class Frm_Cloud_CMM376_4G
         If ContrConfig.Name = ContrNames(16) Then
             EditConfig_1.Visible = True
             EditConfig_2.Visible = False
-            Me.GroupBox1.Height = 310
+            Me.GroupBox1.Height = 310 * CurrentAutoScaleDimensions.Height / 12
 
             EditConfig_1.CTrackMin = 0
             EditConfig_1.CNumMin = 0
