@@ -2,50 +2,55 @@
 Public Class IpAddr
     Inherits UserControl
 
-    Private ReadOnly Octets() As NumericUpDown
+    Private ReadOnly Octets() As TextBox
 
     Public Sub New()
-        Octets = New NumericUpDown(3) {}
+        Octets = New TextBox(3) {}
         For Index As Integer = 0 To 3
-            Octets(Index) = New NumericUpDown With {.Maximum = 255, .Width = 48, .Location = New Point(Index * 52, 0)}
+            Octets(Index) = New TextBox With {.MaxLength = 3, .Width = 35, .Location = New Point(Index * 38, 0)}
             Controls.Add(Octets(Index))
         Next
-        Size = New Size(210, 24)
+        Size = New Size(151, 24)
     End Sub
+
+    ''' <summary>The number typed in one octet box, kept to 0 to 255.</summary>
+    Private Function Octet(Index As Integer) As Byte
+        Return Math.Min(Math.Max(Val(Octets(Index).Text), 0), 255)
+    End Function
 
     Public Property Addr1 As Byte
         Get
-            Return Octets(0).Value
+            Return Octet(0)
         End Get
         Set(value As Byte)
-            Octets(0).Value = value
+            Octets(0).Text = value
         End Set
     End Property
 
     Public Property Addr2 As Byte
         Get
-            Return Octets(1).Value
+            Return Octet(1)
         End Get
         Set(value As Byte)
-            Octets(1).Value = value
+            Octets(1).Text = value
         End Set
     End Property
 
     Public Property Addr3 As Byte
         Get
-            Return Octets(2).Value
+            Return Octet(2)
         End Get
         Set(value As Byte)
-            Octets(2).Value = value
+            Octets(2).Text = value
         End Set
     End Property
 
     Public Property Addr4 As Byte
         Get
-            Return Octets(3).Value
+            Return Octet(3)
         End Get
         Set(value As Byte)
-            Octets(3).Value = value
+            Octets(3).Text = value
         End Set
     End Property
 
@@ -56,7 +61,7 @@ Public Class IpAddr
         Set(value As String)
             Dim Parts() As String = value.Split("."c)
             For Index As Integer = 0 To Math.Min(Parts.Length, 4) - 1
-                Octets(Index).Value = Math.Min(Math.Max(Val(Parts(Index)), 0), 255)
+                Octets(Index).Text = Math.Min(Math.Max(Val(Parts(Index)), 0), 255)
             Next
         End Set
     End Property
