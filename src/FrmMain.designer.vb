@@ -244,6 +244,7 @@ Partial Class FrmMain
         Me.KeyPreview = True
         Me.MainMenuStrip = Me.MenuStrip
         Me.Name = "FrmMain"
+        Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
         Me.MenuStrip.ResumeLayout(False)
         Me.ToolStrip.ResumeLayout(False)
         Me.StatusStrip.ResumeLayout(False)
