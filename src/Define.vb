@@ -41,10 +41,10 @@ Module Define
     Public RunTimeM As UInt16
 
     ''' <summary>
-    ''' The form is created when this module is first touched. Clicking it only hands focus back to
-    ''' the main tree.
+    ''' The page open in the main window, none until a node opens one (so that the module stand-in
+    ''' can build a model's blocks without a display). Clicking it only hands focus back to the main tree.
     ''' </summary>
-    Public WithEvents fr As New Form
+    Public WithEvents fr As Form
     Public Sub Fr_Click(sender As System.Object, e As System.EventArgs) Handles fr.Click
         FrmMain.TreeView1.Focus()
     End Sub

@@ -22,6 +22,11 @@ Module Program
     Public ReadOnly Models() As String = {"CMM366B-4G", "CMM368", "CMM366-ET", "CMM366-3G", "CMM366-WIFI", "CMM365-2G",
         "CMM366-4G", "CMM366A-ET", "CMM366A-3G", "CMM366A-WIFI", "CMM366A-4G", "CMM365A-2G", "CMM366-4G-WP",
         "CMM366-4G-DORMENIA", "CMM365-4G", "CMM366-4G-DORMENIA-RF", "CMM376-4G"}
+    ' The class File > New makes for each model, given its name.
+    ReadOnly Classes() As Type = {GetType(CMM366B_4G), GetType(CMM368_contr), GetType(CMM366_ET), GetType(CMM366_3G),
+        GetType(CMM366_WiFi), GetType(CMM365_2G), GetType(CMM366_4G), GetType(CMM366_ET), GetType(CMM366_3G), GetType(CMM366_WiFi),
+        GetType(CMM366_4G), GetType(CMM365_2G), GetType(CMM366_4G), GetType(CMM366B_4G_DORMENIA), GetType(CMM365_4G),
+        GetType(CMM366B_4G_DORMENIA_RF), GetType(CMM376_4G)}
 
     ReadOnly Holding(65535) As UShort   ' functions 3, 5, 6
     ReadOnly Inputs(65535) As UShort    ' function 4
@@ -82,9 +87,18 @@ Module Program
         Loop
     End Function
 
-    ' Model name (high byte first, padded with 0) and version in the input registers, a plausible
+    ' The configuration File > New gives the model in the program, each block at its start address;
+    ' model name (high byte first, padded with 0) and version in the input registers, a plausible
     ' live data block, WiFi scan text for WiFi models and the SD-card header.
     Sub Defaults(records As Integer)
+        If Array.IndexOf(Models, Model) >= 0 Then
+            ' Made without its constructor, which ticks the model's items in the program's menus.
+            Dim c As Controller = Runtime.Serialization.FormatterServices.GetUninitializedObject(Classes(Array.IndexOf(Models, Model)))
+            c.Name = Model : c.BigConfigList = New List(Of BigConfig) : c.CreateConfigs()
+            For Each b As BigConfig In c.BigConfigList
+                For k As Integer = 0 To b.ConfigList.Count - 1 : Holding(b.StartAddr + k) = b.ConfigList(k).InitValue : Next
+            Next
+        End If
         Dim name As String = Model
         If name.Length > 20 Then
             Console.WriteLine("note: the name has " & name.Length & " characters; ten registers carry only """ & name.Substring(0, 20) & """")
