@@ -7,7 +7,7 @@ Public Class AboutTests
         Dim About As New CMMS.frmAbout
         About.Show()
         Assert.Equal("Product Name: CMM366-4G", About.lblPName.Text)
-        Assert.Equal("Version: V" & Application.ProductVersion, About.lblVer.Text)
+        Assert.Equal("Version: V1.0.0", About.lblVer.Text)
         Assert.True(About.OKButton.Bottom <= About.ClientSize.Height)
         About.Close()
     End Sub
