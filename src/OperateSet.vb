@@ -25,12 +25,18 @@ Public Class OperateSet
     End Sub
 
     ''' <summary>
-    ''' A changed password must be typed again alike; nothing is kept until every changed row
-    ''' agrees. SaveConfig keeps OperatePW in the settings when the program closes.
+    ''' A changed password must be typed again alike, and none may be left empty (InPW takes no
+    ''' empty password); nothing is kept until every changed row agrees. SaveConfig keeps OperatePW
+    ''' in the settings when the program closes.
     ''' </summary>
     Private Sub BtnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnOK.Click
         Dim k As Integer
         For k = 0 To 2
+            If PWBox(k).Enabled And PWBox(k).Text = "" Then
+                MsgBox(Info(info_Text.密码不能为空), MsgBoxStyle.Exclamation, Info(info_Text.提示))
+                PWBox(k).Focus()
+                Exit Sub
+            End If
             If PWBox(k).Enabled And PWBox(k).Text <> OperatePW(InPW.PWIndex(k, 0), InPW.PWIndex(k, 1)) And PWBox(k).Text <> ReBox(k).Text Then
                 MsgBox(Info(info_Text.密码输入不一致), MsgBoxStyle.Exclamation, Info(info_Text.提示))
                 ReBox(k).Focus()

@@ -61,11 +61,12 @@ Module Parameter
         升级成功 = 50
         升级失败 = 51
         请选择正确的模块型号 = 52
+        密码不能为空 = 53
     End Enum
 
-    Public info_Text_C() As String = Para_CMM365_4G.info_Text_C.Concat({"不支持该功能！", "共读取数据数：", "，预计需要", "分钟", "升级成功！", "升级失败！", "请选择正确的模块型号！"}).ToArray()
+    Public info_Text_C() As String = Para_CMM365_4G.info_Text_C.Concat({"不支持该功能！", "共读取数据数：", "，预计需要", "分钟", "升级成功！", "升级失败！", "请选择正确的模块型号！", "密码不能为空！"}).ToArray()
 
-    Public info_Text_E() As String = Para_CMM365_4G.info_Text_E.Concat({"This function is not supported!", "Records to read: ", ", about ", " min", "Upgrade completed!", "Upgrade failed!", "Please choose the model of the module!"}).ToArray()
+    Public info_Text_E() As String = Para_CMM365_4G.info_Text_E.Concat({"This function is not supported!", "Records to read: ", ", about ", " min", "Upgrade completed!", "Upgrade failed!", "Please choose the model of the module!", "The password must not be empty!"}).ToArray()
 
     ''' <summary>Time zones as "UTC+hh:mm"; the pages take the hours from characters 5 to 7.</summary>
     Public UTC_C() As String = {"UTC-12:00", "UTC-11:00", "UTC-10:00", "UTC-09:30", "UTC-09:00", "UTC-08:00", "UTC-07:00", "UTC-06:00", "UTC-05:00", "UTC-04:00", "UTC-03:30", "UTC-03:00", "UTC-02:00", "UTC-01:00", "UTC+00:00", "UTC+01:00", "UTC+02:00", "UTC+03:00", "UTC+03:30", "UTC+04:00", "UTC+04:30", "UTC+05:00", "UTC+05:30", "UTC+05:45", "UTC+06:00", "UTC+06:30", "UTC+07:00", "UTC+08:00", "UTC+08:45", "UTC+09:00", "UTC+09:30", "UTC+10:00", "UTC+10:30", "UTC+11:00", "UTC+12:00", "UTC+12:45", "UTC+13:00", "UTC+14:00"}

@@ -72,7 +72,7 @@ Public Class PermissionTests
     End Sub
 
     <Fact>
-    Public Sub OperateSetChangesTheLevelsOwnPasswordOnceTypedTwiceAlike()
+    Public Sub OperateSetChangesTheLevelsOwnPasswordOnceTypedTwiceAlikeAndNotEmpty()
         Dim Dialog As New CMMS.OperateSet
         CMMS.Define.OperatePower = CMMS.Define.OperatePowers.用户
         Dialog.Show()
@@ -87,6 +87,14 @@ Public Class PermissionTests
         Assert.Contains(CMMS.Common.Info(CMMS.info_Text.密码输入不一致), Dialogs.Shown.Last())
         Assert.Equal("1111", CMMS.Define.OperatePW(0, 0))
 
+        Dialog.TxtPW1.Text = ""
+        Dialog.TxtRe1.Text = ""
+        AnswerNext(DialogResult.OK)
+        Dialog.BtnOK.PerformClick()
+        Assert.Contains(CMMS.Common.Info(CMMS.info_Text.密码不能为空), Dialogs.Shown.Last())
+        Assert.Equal("1111", CMMS.Define.OperatePW(0, 0))
+
+        Dialog.TxtPW1.Text = "4321"
         Dialog.TxtRe1.Text = "4321"
         Dialog.BtnOK.PerformClick()
         Dialog.Close()
