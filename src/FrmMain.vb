@@ -160,6 +160,8 @@ Partial Public Class FrmMain
         ' "USB" is always index 0, so every fallback to SelectedIndex 0 selects USB.
         PortToolStripComboBox.Items.Add("USB")
         PortToolStripComboBox.Items.AddRange(System.IO.Ports.SerialPort.GetPortNames)
+        ' Connection ▸ Port offers the same ports; SelectedIndexChanged ticks the chosen one.
+        For Each Port As String In PortToolStripComboBox.Items : PortToolStripMenuItem.DropDownItems.Add(Port) : Next
         If ComPort = "" Then
             PortToolStripComboBox.SelectedIndex = 0
         Else
@@ -181,6 +183,7 @@ Partial Public Class FrmMain
 
     Private Sub PortToolStripComboBox_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PortToolStripComboBox.SelectedIndexChanged
         ComPort = PortToolStripComboBox.Text
+        For Each Item As ToolStripMenuItem In PortToolStripMenuItem.DropDownItems : Item.Checked = (Item.Text = ComPort) : Next
         ' The device address applies only to serial ports, so it is hidden while USB is chosen.
         If ComPort = "USB" Then
             USB_Com = True
