@@ -15,13 +15,18 @@ Module PrintConfig
     ''' Reads the module's ID into BarCode and prints PrinterPara.打印张数 labels of it, one a page,
     ''' on the printer the settings name (the default printer when none is named). The ID is the six
     ''' registers from 模块ID低 (9917 to 9922) read with function 3, four hex digits each, which
-    ''' gives the 24 characters PrinterBarCode prints. With no module answering it says 通讯失败 and
-    ''' prints nothing.
+    ''' gives the 24 characters PrinterBarCode prints. With no module answering it says 通讯失败, and
+    ''' with a module of another model than the chosen one 请选择正确的模块型号 as Write does, since
+    ''' the MAC would be read from the chosen model's blocks; either way it prints nothing.
     ''' </summary>
     Public Sub c()
         Dim i As Integer
         If Com_Err Or ComData_Err OrElse ReadWriteData(ModAddr, 3, Addr_ModuleInfo + ModuleInfo.模块ID低, 6) = False Then
             MsgBox(Info(info_Text.通讯失败), MsgBoxStyle.Exclamation, Info(info_Text.提示))
+            Exit Sub
+        End If
+        If (ContrConfig.Name <> ContrConfig.ModuleName) Then
+            MsgBox(Info(info_Text.请选择正确的模块型号), MsgBoxStyle.Exclamation, Info(info_Text.警告))
             Exit Sub
         End If
         BarCode = ""

@@ -48,6 +48,28 @@ Public Class PrintTests
     End Sub
 
     <Fact>
+    Public Sub PrintIsRefusedWhenTheModuleIsAnotherModel()
+        Main.Show()
+        AnswerNext(DialogResult.OK)
+        Main.CMM366B4GToolStripMenuItem.PerformClick()
+        CMMS.Define.FirstConnect = True
+        Main.PortToolStripComboBox.SelectedItem = "USB"
+        Using Module_ As New StandIn("CMM366-WIFI")
+            StandIn.RunUntil(Function() Not CMMS.Define.Com_Err AndAlso CMMS.Define.ContrConfig.ModuleName = "CMM366-WIFI")
+            Dim Printed As New PreviewPrintController
+            CMMS.PrintConfig.Document.PrintController = Printed
+            Try
+                AnswerNext(DialogResult.OK)
+                CMMS.PrintConfig.c()
+            Finally
+                CMMS.PrintConfig.Document.PrintController = Nothing
+            End Try
+            Assert.Contains(CMMS.Common.Info(CMMS.info_Text.请选择正确的模块型号), Dialogs.Shown.Last())
+            Assert.Empty(Printed.GetPreviewPageInfo())
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub PrintWithNoModuleSaysSoAndPrintsNothing()
         Main.Show()
         CMMS.Define.Com_Err = True
