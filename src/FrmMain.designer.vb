@@ -4,6 +4,16 @@ Partial Class FrmMain
 
     Private components As System.ComponentModel.IContainer
 
+    ''' <summary>Disposes the components too, so that TmrWork stops polling with the window gone.</summary>
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then components.Dispose()
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
     ''' <summary>
     ''' Places every control of the main window: menus, tool strip, tree and page area, status
     ''' strip. Captions are set by ChangeLanguage when the form loads.

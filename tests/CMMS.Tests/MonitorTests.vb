@@ -6,10 +6,11 @@ Public Class MonitorTests
 
     ''' <summary>Chooses the model by File ▸ New and port USB, and waits for the module to answer.</summary>
     Private Sub Connect(Model As String)
+        ' Set first: the module is already there, and its prompt must not open inside File ▸ New's.
+        CMMS.Define.FirstConnect = True
         Main.Show()
         AnswerNext(DialogResult.OK)
         Main.NewToolStripMenuItem.DropDownItems.OfType(Of ToolStripMenuItem).First(Function(Item) Item.Text = Model).PerformClick()
-        CMMS.Define.FirstConnect = True
         Main.PortToolStripComboBox.SelectedItem = "USB"
         StandIn.RunUntil(Function() CMMS.Define.ContrConfig.ModuleName = Model AndAlso Main.ReadToolStripButton.Enabled)
     End Sub
