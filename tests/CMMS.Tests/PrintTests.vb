@@ -56,16 +56,7 @@ Public Class PrintTests
         Main.PortToolStripComboBox.SelectedItem = "USB"
         Using Module_ As New StandIn("CMM366-WIFI")
             StandIn.RunUntil(Function() Not CMMS.Define.Com_Err AndAlso CMMS.Define.ContrConfig.ModuleName = "CMM366-WIFI")
-            Dim Printed As New PreviewPrintController
-            CMMS.PrintConfig.Document.PrintController = Printed
-            Try
-                AnswerNext(DialogResult.OK)
-                CMMS.PrintConfig.c()
-            Finally
-                CMMS.PrintConfig.Document.PrintController = Nothing
-            End Try
-            Assert.Contains(CMMS.Common.Info(CMMS.info_Text.请选择正确的模块型号), Dialogs.Shown.Last())
-            Assert.Empty(Printed.GetPreviewPageInfo())
+            PrintIsRefused(CMMS.info_Text.请选择正确的模块型号)
         End Using
     End Sub
 
@@ -73,6 +64,11 @@ Public Class PrintTests
     Public Sub PrintWithNoModuleSaysSoAndPrintsNothing()
         Main.Show()
         CMMS.Define.Com_Err = True
+        PrintIsRefused(CMMS.info_Text.通讯失败)
+    End Sub
+
+    ''' <summary>File ▸ Print, to a PreviewPrintController: it shows Message and prints no page.</summary>
+    Private Shared Sub PrintIsRefused(Message As CMMS.info_Text)
         Dim Printed As New PreviewPrintController
         CMMS.PrintConfig.Document.PrintController = Printed
         Try
@@ -81,7 +77,7 @@ Public Class PrintTests
         Finally
             CMMS.PrintConfig.Document.PrintController = Nothing
         End Try
-        Assert.Contains(CMMS.Common.Info(CMMS.info_Text.通讯失败), Dialogs.Shown.Last())
+        Assert.Contains(CMMS.Common.Info(Message), Dialogs.Shown.Last())
         Assert.Empty(Printed.GetPreviewPageInfo())
     End Sub
 
