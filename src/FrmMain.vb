@@ -40,9 +40,9 @@ Partial Public Class FrmMain
             If OpenFileDialog1.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
                 FName = OpenFileDialog1.FileName
                 If LoadConfigs(FName) = True Then
+                    ConfigToolStripTextBox.Text = FName
                     ConfigToolStripLabel.Visible = True
                     ConfigToolStripTextBox.Visible = True
-                    ConfigToolStripTextBox.Text = FName
                     ReadWriteFlag = _ReadWriteFlag.更换型号
                     Me.TreeView1.Nodes(0).Expand()
                     Me.TreeView1.SelectedNode = TreeView1.Nodes(0)

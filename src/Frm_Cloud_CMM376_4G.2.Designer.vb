@@ -262,7 +262,6 @@ Partial Class Frm_Cloud_CMM376_4G : Inherits System.Windows.Forms.Form
         Me.NumericUpDown2.Name = "NumericUpDown2"
         Me.NumericUpDown2.Size = New System.Drawing.Size(60, 21)
         Me.NumericUpDown2.TabIndex = 176
-        Me.NumericUpDown2.UpDownAlign = System.Windows.Forms.LeftRightAlignment.Left
         Me.NumericUpDown2.Value = New Decimal(New Integer() {1, 0, 0, 0})
         '
         'Label31
@@ -286,7 +285,6 @@ Partial Class Frm_Cloud_CMM376_4G : Inherits System.Windows.Forms.Form
         Me.NumericUpDown1.Name = "NumericUpDown1"
         Me.NumericUpDown1.Size = New System.Drawing.Size(60, 21)
         Me.NumericUpDown1.TabIndex = 173
-        Me.NumericUpDown1.UpDownAlign = System.Windows.Forms.LeftRightAlignment.Left
         Me.NumericUpDown1.Value = New Decimal(New Integer() {1, 0, 0, 0})
         '
         'Label30

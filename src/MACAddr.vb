@@ -18,7 +18,7 @@ Public Class MACAddr
             Return Val("&H" & Bytes(0).Text)
         End Get
         Set(value As Byte)
-            Bytes(0).Text = Hex(value)
+            Bytes(0).Text = Hex(value).PadLeft(2, "0"c)
         End Set
     End Property
 
@@ -27,7 +27,7 @@ Public Class MACAddr
             Return Val("&H" & Bytes(1).Text)
         End Get
         Set(value As Byte)
-            Bytes(1).Text = Hex(value)
+            Bytes(1).Text = Hex(value).PadLeft(2, "0"c)
         End Set
     End Property
 
@@ -36,7 +36,7 @@ Public Class MACAddr
             Return Val("&H" & Bytes(2).Text)
         End Get
         Set(value As Byte)
-            Bytes(2).Text = Hex(value)
+            Bytes(2).Text = Hex(value).PadLeft(2, "0"c)
         End Set
     End Property
 
@@ -45,7 +45,7 @@ Public Class MACAddr
             Return Val("&H" & Bytes(3).Text)
         End Get
         Set(value As Byte)
-            Bytes(3).Text = Hex(value)
+            Bytes(3).Text = Hex(value).PadLeft(2, "0"c)
         End Set
     End Property
 
@@ -54,7 +54,7 @@ Public Class MACAddr
             Return Val("&H" & Bytes(4).Text)
         End Get
         Set(value As Byte)
-            Bytes(4).Text = Hex(value)
+            Bytes(4).Text = Hex(value).PadLeft(2, "0"c)
         End Set
     End Property
 
@@ -63,7 +63,7 @@ Public Class MACAddr
             Return Val("&H" & Bytes(5).Text)
         End Get
         Set(value As Byte)
-            Bytes(5).Text = Hex(value)
+            Bytes(5).Text = Hex(value).PadLeft(2, "0"c)
         End Set
     End Property
 End Class
