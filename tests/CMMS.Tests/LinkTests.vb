@@ -2,14 +2,6 @@
 Public Class LinkTests
     Private ReadOnly Main As CMMS.FrmMain = CMMS.My.MyProject.Forms.FrmMain
 
-    Private Sub ChooseModel(Item As ToolStripMenuItem)
-        Main.Show()
-        AnswerNext(DialogResult.OK)
-        Item.PerformClick()
-        CMMS.Define.FirstConnect = True
-        Main.PortToolStripComboBox.SelectedItem = "USB"
-    End Sub
-
     Private Function Connected(Module_ As StandIn, Model As String) As Func(Of Boolean)
         Return Function() Module_.Lines.Any(Function(Line) Line.StartsWith("fun 3 start 0 ")) AndAlso
             Main.PicConnToolStripStatusLabel.Text.EndsWith(" - " & Model) AndAlso Main.ReadToolStripButton.Enabled
@@ -17,7 +9,7 @@ Public Class LinkTests
 
     <Fact>
     Public Sub ConnectShowsTheModulesModelAndItsLights()
-        ChooseModel(Main.CMM3664GToolStripMenuItem)
+        StandIn.ChooseModelOnUsb(Main.CMM3664GToolStripMenuItem)
         CMMS.Define.LanguageSoft = CMMS.Define.Language.英文
         Using Module_ As New StandIn("CMM366-4G", "--set 0=24", "--set 8=30")
             StandIn.RunUntil(Connected(Module_, "CMM366-4G"))
@@ -31,7 +23,7 @@ Public Class LinkTests
 
     <Fact>
     Public Sub ReadSwitchesToTheModulesModelAndShowsItsValues()
-        ChooseModel(Main.CMM366WiFiToolStripMenuItem)
+        StandIn.ChooseModelOnUsb(Main.CMM366WiFiToolStripMenuItem)
         Using Module_ As New StandIn("CMM366-4G", "--set 1200=7", "--set 1100=16961")
             StandIn.RunUntil(Connected(Module_, "CMM366-4G"))
             ReadConfiguration()
@@ -45,7 +37,7 @@ Public Class LinkTests
 
     <Fact>
     Public Sub WriteStoresTheEditedValuesInTheModule()
-        ChooseModel(Main.CMM3664GToolStripMenuItem)
+        StandIn.ChooseModelOnUsb(Main.CMM3664GToolStripMenuItem)
         Using Module_ As New StandIn("CMM366-4G")
             StandIn.RunUntil(Connected(Module_, "CMM366-4G"))
             ReadConfiguration()
@@ -64,7 +56,7 @@ Public Class LinkTests
 
     <Fact>
     Public Sub WriteIsRefusedWhenTheModuleIsAnotherModel()
-        ChooseModel(Main.CMM366WiFiToolStripMenuItem)
+        StandIn.ChooseModelOnUsb(Main.CMM366WiFiToolStripMenuItem)
         CMMS.Define.ContrConfig.ModuleName = "CMM366-4G"
         AnswerNext(DialogResult.OK)
         Main.WriteToolStripButton.PerformClick()
@@ -75,7 +67,7 @@ Public Class LinkTests
     ''' <summary>The WiFi page writes the network name from register 1023 and asks for a scan at 39.</summary>
     <Fact>
     Public Sub TheWiFiPageWritesFromRegister1023AndScansAt39()
-        ChooseModel(Main.CMM366WiFiToolStripMenuItem)
+        StandIn.ChooseModelOnUsb(Main.CMM366WiFiToolStripMenuItem)
         Using Module_ As New StandIn("CMM366-WIFI")
             StandIn.RunUntil(Connected(Module_, "CMM366-WIFI"))
             CMMS.Define.OperatePower = CMMS.Define.OperatePowers.厂家

@@ -9,11 +9,7 @@ Public Class PrintTests
 
     <Fact>
     Public Sub PrintDrawsTheModulesIdQrCodeAndImeiOnEachCopy()
-        Main.Show()
-        AnswerNext(DialogResult.OK)
-        Main.CMM366B4GToolStripMenuItem.PerformClick()
-        CMMS.Define.FirstConnect = True
-        Main.PortToolStripComboBox.SelectedItem = "USB"
+        StandIn.ChooseModelOnUsb(Main.CMM366B4GToolStripMenuItem)
         ' ID words 0041 003A 3235 510B 3738 3836 at 9917..9922; IMEI 861234567890123 in words 39..42.
         Using Module_ As New StandIn("CMM366B-4G", "--set 9917=0x41 --set 9918=0x3A --set 9919=0x3235 --set 9920=0x510B --set 9921=0x3738 --set 9922=0x3836",
                                      "--set 39=50379 --set 40=52348 --set 41=3913 --set 42=3")
@@ -49,11 +45,7 @@ Public Class PrintTests
 
     <Fact>
     Public Sub PrintIsRefusedWhenTheModuleIsAnotherModel()
-        Main.Show()
-        AnswerNext(DialogResult.OK)
-        Main.CMM366B4GToolStripMenuItem.PerformClick()
-        CMMS.Define.FirstConnect = True
-        Main.PortToolStripComboBox.SelectedItem = "USB"
+        StandIn.ChooseModelOnUsb(Main.CMM366B4GToolStripMenuItem)
         Using Module_ As New StandIn("CMM366-WIFI")
             StandIn.RunUntil(Function() Not CMMS.Define.Com_Err AndAlso CMMS.Define.ContrConfig.ModuleName = "CMM366-WIFI")
             PrintIsRefused(CMMS.info_Text.请选择正确的模块型号)

@@ -41,6 +41,16 @@ Public Class StandIn
         Environment.SetEnvironmentVariable("CMMS_MODULE", Nothing)
     End Sub
 
+    ''' <summary>File ▸ New of the model Item names, confirmed, then the USB port, where a stand-in answers.</summary>
+    Public Shared Sub ChooseModelOnUsb(Item As ToolStripMenuItem)
+        Dim Main As CMMS.FrmMain = CMMS.My.MyProject.Forms.FrmMain
+        Main.Show()
+        AnswerNext(DialogResult.OK)
+        Item.PerformClick()
+        CMMS.Define.FirstConnect = True
+        Main.PortToolStripComboBox.SelectedItem = "USB"
+    End Sub
+
     ''' <summary>Lets the program run, as its message loop does, until Done holds (or 20 s pass).</summary>
     Public Shared Sub RunUntil(Done As Func(Of Boolean))
         Dim Limit As Date = Now.AddSeconds(20)
