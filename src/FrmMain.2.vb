@@ -76,7 +76,7 @@ Partial Public Class FrmMain
                 TLSLink.Text = "Link"
                 TLSLink.Image = My.Resources.Green_Ulight
                 TLSRS485.Visible = True
-                TslGSM.Text = "  |  GSM:"
+                If Not (ContrConfig.Name = ContrNames(4) Or ContrConfig.Name = ContrNames(9)) Then TslGSM.Text = "  |  GSM:"
             End If
 
             If ContrConfig.Name = ContrNames(5) Or ContrConfig.Name = ContrNames(11) Or ContrConfig.Name = ContrNames(1) Or ContrConfig.Name = ContrNames(14) Or ContrConfig.ModuleName = ContrNames(15) Or ContrConfig.ModuleName = ContrNames(16) Then
