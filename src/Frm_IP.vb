@@ -152,9 +152,16 @@ Public Class Frm_IP
         Dim pingSender As Ping
         Dim reply As PingReply
         pingSender = New Ping()
-        ' Only the IP address field is pinged. Send blocks the UI thread for up to the 5000 ms
-        ' timeout.
-        reply = pingSender.Send(IpAddr1.IpAddress, 5000)
+        Try
+            ' Only the IP address field is pinged. Send blocks the UI thread for up to the 5000 ms
+            ' timeout.
+            reply = pingSender.Send(IpAddr1.IpAddress, 5000)
+        Catch ex As Exception
+            MsgBox(Info(info_Text.连接失败), MsgBoxStyle.Exclamation, Info(info_Text.提示))
+            Exit Sub
+        Finally
+            pingSender.Dispose()
+        End Try
         If reply.Status = IPStatus.Success Then
             MsgBox(Info(info_Text.连接成功), MsgBoxStyle.Information, Info(info_Text.提示))
         ElseIf reply.Status = IPStatus.DestinationNetworkUnreachable Then
