@@ -136,18 +136,24 @@ Public Class Frm_IP_CMM366_ET
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim ipsender As New Ping
-        Dim ipresult As PingReply
-        ' Only the IP address field is pinged. Send is synchronous, so the form stops responding
-        ' for up to 5000 ms.
-        ipresult = ipsender.Send(IpAddr1.IpAddress, 5000)
-        If (ipresult.Status = IPStatus.Success) Then
-            MsgBox(Common.Info(Parameter.info_Text.连接成功), MsgBoxStyle.Information, Common.Info(Parameter.info_Text.提示))
-        ElseIf ipresult.Status = IPStatus.DestinationNetworkUnreachable Then
-            MsgBox(Common.Info(Parameter.info_Text.连接失败请检查网络), MsgBoxStyle.Exclamation, Common.Info(Parameter.info_Text.提示))
-        Else
-            MsgBox(Common.Info(Parameter.info_Text.连接失败), MsgBoxStyle.Exclamation, Common.Info(Parameter.info_Text.提示))
-        End If
+        Using ipsender As New Ping
+            Dim ipresult As PingReply
+            Try
+                ' Only the IP address field is pinged. Send is synchronous, so the form stops
+                ' responding for up to 5000 ms.
+                ipresult = ipsender.Send(IpAddr1.IpAddress, 5000)
+            Catch ex As Exception
+                MsgBox(Common.Info(Parameter.info_Text.连接失败), MsgBoxStyle.Exclamation, Common.Info(Parameter.info_Text.提示))
+                Exit Sub
+            End Try
+            If (ipresult.Status = IPStatus.Success) Then
+                MsgBox(Common.Info(Parameter.info_Text.连接成功), MsgBoxStyle.Information, Common.Info(Parameter.info_Text.提示))
+            ElseIf ipresult.Status = IPStatus.DestinationNetworkUnreachable Then
+                MsgBox(Common.Info(Parameter.info_Text.连接失败请检查网络), MsgBoxStyle.Exclamation, Common.Info(Parameter.info_Text.提示))
+            Else
+                MsgBox(Common.Info(Parameter.info_Text.连接失败), MsgBoxStyle.Exclamation, Common.Info(Parameter.info_Text.提示))
+            End If
+        End Using
     End Sub
 
     Private Sub RadioButton1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton1.CheckedChanged

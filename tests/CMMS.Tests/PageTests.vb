@@ -63,6 +63,11 @@ Public Class PageTests
         Next
         Dim Page = Open(Of CMMS.Frm_IP_CMM366_ET)("IP设置")
         Assert.Equal("192.168.1.20", Page.IpAddr1.IpAddress)
+        ' Ping with the address 0.0.0.0, which Ping refuses to send to: the page says it failed.
+        Page.IpAddr1.IpAddress = "0.0.0.0"
+        AnswerNext(DialogResult.OK)
+        Page.Button1.PerformClick()
+        Assert.Contains(CMMS.Common.Info(CMMS.info_Text.连接失败), Dialogs.Shown.Last())
         Page.IpAddr1.IpAddress = "10.0.0.9"
         Page.MacAddr1.MAC6 = &HAB
         Leave()
