@@ -136,16 +136,24 @@ Public Class Frm_WiFi_CMM366_WiFi
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim ping As New Ping
-        ' The ping targets the IP address field, and the call blocks the form for up to 5000 ms.
-        Dim pingreply As PingReply = ping.Send(IpAddr1.IpAddress, 5000)
-        If pingreply.Status = IPStatus.Success Then
-            MsgBox(Common.Info(Parameter.info_Text.连接成功), MsgBoxStyle.Information + MsgBoxStyle.OkOnly, Common.Info(Parameter.info_Text.提示))
-        ElseIf pingreply.Status = IPStatus.DestinationNetworkUnreachable Then
-            MsgBox(Common.Info(Parameter.info_Text.连接失败请检查网络), MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, Common.Info(Parameter.info_Text.提示))
-        Else
-            MsgBox(Common.Info(Parameter.info_Text.连接失败), MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, Common.Info(Parameter.info_Text.提示))
-        End If
+        Using ping As New Ping
+            Dim pingreply As PingReply
+            Try
+                ' The ping targets the IP address field, and the call blocks the form for up to
+                ' 5000 ms.
+                pingreply = ping.Send(IpAddr1.IpAddress, 5000)
+            Catch ex As Exception
+                MsgBox(Common.Info(Parameter.info_Text.连接失败), MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, Common.Info(Parameter.info_Text.提示))
+                Exit Sub
+            End Try
+            If pingreply.Status = IPStatus.Success Then
+                MsgBox(Common.Info(Parameter.info_Text.连接成功), MsgBoxStyle.Information + MsgBoxStyle.OkOnly, Common.Info(Parameter.info_Text.提示))
+            ElseIf pingreply.Status = IPStatus.DestinationNetworkUnreachable Then
+                MsgBox(Common.Info(Parameter.info_Text.连接失败请检查网络), MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, Common.Info(Parameter.info_Text.提示))
+            Else
+                MsgBox(Common.Info(Parameter.info_Text.连接失败), MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, Common.Info(Parameter.info_Text.提示))
+            End If
+        End Using
     End Sub
 
     Private Sub RadioButton1_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton1.CheckedChanged
@@ -166,6 +174,8 @@ Public Class Frm_WiFi_CMM366_WiFi
         ' the tick is skipped.
         If (ComData_Err Or Com_Err) Then
             Array.Clear(RealTimeWiFiData, 0, RealTimeWiFiData.Length)
+            WiFiStr = ""
+            DisposeWiFiEntries()
             FlowLayoutPanel1.Controls.Clear()
             Exit Sub
         End If
@@ -193,6 +203,7 @@ Public Class Frm_WiFi_CMM366_WiFi
 
         If tStr <> "" Then
             Dim tsttsts As String() = Split(Trim(tStr), vbCrLf)
+            DisposeWiFiEntries()
             FlowLayoutPanel1.Controls.Clear()
             ' This drops the last line of the split, and only the remaining lines are turned into
             ' entries.
@@ -214,6 +225,12 @@ Public Class Frm_WiFi_CMM366_WiFi
                 End If
             Next
         End If
+    End Sub
+
+    Private Sub DisposeWiFiEntries()
+        For Each c As Control In FlowLayoutPanel1.Controls.Cast(Of Control).ToArray()
+            c.Dispose()
+        Next
     End Sub
 
     Private Sub WiFiInfo_MyClick(ByVal sender As Object, ByVal e As System.EventArgs)
