@@ -59,17 +59,11 @@ Public Class Frm_EventLog
         ComCmd.ReadSDCard_Data = True
     End Sub
 
-    ''' <summary>
-    ''' True when Main_Work has read the records asked for, False when it gave up; False also drops
-    ''' the request, which Main_Work would otherwise ask again about on every pass.
-    ''' </summary>
+    ''' <summary>True when Main_Work has read the records asked for, False when it gave up.</summary>
     Public Sub ReadSDCard_Flag(ReadOK As Boolean)
         BtnRead.Enabled = True
         LblState.Text = ""
-        If Not ReadOK Then
-            ComCmd.ReadSDCard_Data = False
-            Exit Sub
-        End If
+        If Not ReadOK Then Exit Sub
         LstRecords.BeginUpdate()
         LstRecords.Items.Clear()
         ' An empty card leaves one blank record.

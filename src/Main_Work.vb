@@ -70,8 +70,9 @@ Module Main_Work
                         If Define.RealTimeData(25) < 20 Then
                             MsgBox(Common.Info(Info_Text.不支持该功能))
                             Frm_EventLog.ReadSDCard_Flag(False)
-                            ' Leaves ReadSDCard_Data and WorkNum as they are, so this check runs
-                            ' again on the next pass through step 2.
+                            ' Clears ReadSDCard_Data and leaves WorkNum as it is, so this check
+                            ' does not run again on the next pass through step 2.
+                            ComCmd.ReadSDCard_Data = False
                             Exit Sub
                         End If
                         If Common.ReadSDCard_Data(SDCard_StartID, SDCard_EndID) = False Then
@@ -180,6 +181,7 @@ Module Main_Work
                         Next
                     Else
                         RaiseEvent Ev_MsgboxShow(Common.Info(Info_Text.密码错误或无权操作))
+                        ComCmd.WriteJZData = 0
                     End If
 
                     ' The completion message appears only for a write that starts at register 1023

@@ -70,13 +70,21 @@ Public Class LinkTests
         StandIn.ChooseModelOnUsb(Main.CMM366WiFiToolStripMenuItem)
         Using Module_ As New StandIn("CMM366-WIFI")
             StandIn.RunUntil(Connected(Module_, "CMM366-WIFI"))
-            CMMS.Define.OperatePower = CMMS.Define.OperatePowers.厂家
             Main.TreeView1.SelectedNode = Main.TreeView1.Nodes.Find("WiFi", True).Single()
             Dim Page = Assert.IsType(Of CMMS.Frm_WiFi_CMM366_WiFi)(CMMS.Define.fr)
             StandIn.RunUntil(Function() Page.Button4.Enabled)
             Page.TextBox1.Text = "AB"
-            Dim Answered As Integer = Dialogs.Shown.Count
+            ' Refused: the password box is cancelled, and the refusal is the last thing said. The
+            ' third answer is left for the completion box of the write below.
+            CMMS.Define.OperatePower = CMMS.Define.OperatePowers.只读
+            AnswerNext(DialogResult.Cancel)
             AnswerNext(DialogResult.OK)
+            AnswerNext(DialogResult.OK)
+            Page.Button4.PerformClick()
+            StandIn.RunUntil(Function() CMMS.Define.ComCmd.WriteJZData = 0)
+            Assert.Contains(CMMS.Common.Info(CMMS.info_Text.密码错误或无权操作), Dialogs.Shown.Last())
+            CMMS.Define.OperatePower = CMMS.Define.OperatePowers.厂家
+            Dim Answered As Integer = Dialogs.Shown.Count
             Page.Button4.PerformClick()
             StandIn.RunUntil(Function() Dialogs.Shown.Count > Answered)
             Assert.Contains(CMMS.Common.Info(CMMS.info_Text.模块配置写入完成), Dialogs.Shown.Last())
