@@ -359,9 +359,9 @@ Module Mod_Event
         EventCount = InData(0)
         EventFramCount = InData(1)   '2005数据为2时表示总数,09款2013最大99,每100的余数
         If EventCount = 0 Then '无记录
-            ' ReDim(0) leaves one empty element, not an empty array, and ReadOverEvent is not
-            ' raised on this path.
-            ReDim EventRecord(0)
+            ' ReDim(-1) leaves an empty array, and ReadOverEvent is raised on this path too.
+            ReDim EventRecord(-1)
+            RaiseEvent ReadOverEvent()
             Return True
         End If
         ' The array is resized before the record read, so a failed read below returns False with
