@@ -3,6 +3,8 @@ Imports System.ComponentModel
 Public Class WiFiInfo
     Dim _WiFiName As String
     Dim _WiFiSignalStrength As Double
+    Private Shared ReadOnly _hoverBackground As Image = My.Resources.wifibk2
+    Private Shared ReadOnly _normalBackground As Image = My.Resources.wifibk1
 
     Public Property WiFiName As String
         Get
@@ -42,11 +44,11 @@ Public Class WiFiInfo
     ''' child's MouseEnter then restores the highlight.
     ''' </summary>
     Private Sub Label1_MouseEnter(sender As Object, e As EventArgs) Handles Label1.MouseEnter, PictureBox1.MouseEnter, Me.MouseEnter
-        BackgroundImage = My.Resources.wifibk2
+        BackgroundImage = _hoverBackground
     End Sub
 
     Private Sub WiFiInfo_MouseLeave(sender As Object, e As EventArgs) Handles Label1.MouseLeave, PictureBox1.MouseLeave, Me.MouseLeave
-        BackgroundImage = My.Resources.wifibk1
+        BackgroundImage = _normalBackground
     End Sub
 
     Private Sub Label1_DoubleClick(sender As Object, e As EventArgs) Handles Label1.DoubleClick, PictureBox1.DoubleClick, Me.DoubleClick
