@@ -341,7 +341,7 @@ Module Mod_Event
     Public Event ReadOverEvent()
 
     ''' <summary>
-    ''' This is the same address ReadEventlogF and ClearEvent use as the literal 10000.
+    ''' ReadEventlogF reads the log from this address, and ClearEvent clears it there.
     ''' </summary>
     Public Const EventAddr As UInt32 = 10000
     ''' <summary>
@@ -353,7 +353,7 @@ Module Mod_Event
         Dim EventCount As Short    '记录总数
         Dim EventFramCount As Short   '帧数
 
-        If Not ReadWriteData(ModAddr, &H3, 10000, 2, 0) Then Return False
+        If Not ReadWriteData(ModAddr, &H3, EventAddr, 2, 0) Then Return False
         ' Both header values are copied out here because the next ReadWriteData call refills
         ' InData with record data.
         EventCount = InData(0)
@@ -442,7 +442,7 @@ Module Mod_Event
     Public Function ClearEvent() As Boolean
         ' Zeroing 10000 and 10001 clears the count and frame registers that ReadEventlogF reads
         ' first, so the next read takes the no-record path.
-        If Not ReadWriteData(0, &H6, 10000, 0, 0) Then Return False
+        If Not ReadWriteData(0, &H6, EventAddr, 0, 0) Then Return False
         If Not ReadWriteData(0, &H6, 10001, 0, 0) Then Return False
         ' Raised only when both writes succeed. If the second write fails, the count register may
         ' already be zero.
