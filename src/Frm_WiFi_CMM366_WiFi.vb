@@ -202,24 +202,24 @@ Public Class Frm_WiFi_CMM366_WiFi
         End If
 
         If tStr <> "" Then
-            Dim tsttsts As String() = Split(Trim(tStr), vbCrLf)
+            Dim lines As String() = Split(Trim(tStr), vbCrLf)
             DisposeWiFiEntries()
             FlowLayoutPanel1.Controls.Clear()
             ' This drops the last line of the split, and only the remaining lines are turned into
             ' entries.
-            ReDim Preserve tsttsts(tsttsts.Length - 2)
-            For Each ts As String In tsttsts
-                Dim tt As String() = Split(ts, ",")
+            ReDim Preserve lines(lines.Length - 2)
+            For Each line As String In lines
+                Dim fields As String() = Split(line, ",")
                 ' A line needs at least a name and a signal field, and lines whose first field
                 ' contains "+EVENT" are skipped.
-                If tt.Length > 1 And Not tt(0).Contains("+EVENT") Then
-                    If tt(0) = "" Then Continue For
+                If fields.Length > 1 And Not fields(0).Contains("+EVENT") Then
+                    If fields(0) = "" Then Continue For
                     '加载
                     Dim wi As New WiFiInfo
-                    wi.WiFiName = Trim(tt(0))
+                    wi.WiFiName = Trim(fields(0))
                     ' Val reads the leading number and gives 0 when the field does not start with
                     ' one.
-                    wi.WiFiSignalStrength = Val(tt(1))
+                    wi.WiFiSignalStrength = Val(fields(1))
                     AddHandler wi.MyClick, AddressOf WiFiInfo_MyClick
                     FlowLayoutPanel1.Controls.Add(wi)
                 End If
