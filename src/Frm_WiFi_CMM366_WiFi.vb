@@ -176,7 +176,6 @@ Public Class Frm_WiFi_CMM366_WiFi
             Array.Clear(RealTimeWiFiData, 0, RealTimeWiFiData.Length)
             WiFiStr = ""
             DisposeWiFiEntries()
-            FlowLayoutPanel1.Controls.Clear()
             Exit Sub
         End If
         Button3.Enabled = True
@@ -204,7 +203,6 @@ Public Class Frm_WiFi_CMM366_WiFi
         If tStr <> "" Then
             Dim lines As String() = Split(Trim(tStr), vbCrLf)
             DisposeWiFiEntries()
-            FlowLayoutPanel1.Controls.Clear()
             ' This drops the last line of the split, and only the remaining lines are turned into
             ' entries.
             ReDim Preserve lines(lines.Length - 2)
@@ -227,6 +225,7 @@ Public Class Frm_WiFi_CMM366_WiFi
         End If
     End Sub
 
+    ''' <summary>Disposing an entry also takes it out of the list.</summary>
     Private Sub DisposeWiFiEntries()
         For Each c As Control In FlowLayoutPanel1.Controls.Cast(Of Control).ToArray()
             c.Dispose()
