@@ -35,6 +35,16 @@ Public Class FileTests
         Assert.Contains("-CMM366-4G V", Main.Text)
         Assert.Equal(5US, GPS().IndataValue)
         Assert.Equal(FileName, Main.ConfigToolStripTextBox.Text)
+
+        ' The first model in the list comes back as its own class, as when it is chosen.
+        FileName = IO.Path.ChangeExtension(FileName, ".B.hgm")
+        ChooseModel(Main.CMM366B4GToolStripMenuItem)
+        AnswerNext(DialogResult.OK, FileName)
+        AnswerNext(DialogResult.OK)
+        Main.SaveAsToolStripMenuItem.PerformClick()
+        ChooseModel(Main.CMM366WiFiToolStripMenuItem)
+        OpenFile(FileName)
+        Assert.IsType(Of CMMS.CMM366B_4G)(CMMS.Define.ContrConfig)
     End Sub
 
     <Fact>
