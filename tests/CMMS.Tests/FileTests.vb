@@ -19,14 +19,18 @@ Public Class FileTests
         Main.OpenToolStripMenuItem.PerformClick()
     End Sub
 
+    Private Sub SaveAs(FileName As String)
+        AnswerNext(DialogResult.OK, FileName)
+        AnswerNext(DialogResult.OK)
+        Main.SaveAsToolStripMenuItem.PerformClick()
+    End Sub
+
     <Fact>
     Public Sub SaveAsThenOpenBringsBackTheModelAndItsValues()
         Dim FileName As String = IO.Path.Combine(Folder, Guid.NewGuid().ToString() & ".hgm")
         ChooseModel(Main.CMM3664GToolStripMenuItem)
         GPS().IndataValue = 5
-        AnswerNext(DialogResult.OK, FileName)
-        AnswerNext(DialogResult.OK)
-        Main.SaveAsToolStripMenuItem.PerformClick()
+        SaveAs(FileName)
         Assert.Contains(CMMS.Common.Info(CMMS.info_Text.文件保存成功), Dialogs.Shown.Last())
 
         ChooseModel(Main.CMM366WiFiToolStripMenuItem)
@@ -39,9 +43,7 @@ Public Class FileTests
         ' The first model in the list comes back as its own class, as when it is chosen.
         FileName = IO.Path.ChangeExtension(FileName, ".B.hgm")
         ChooseModel(Main.CMM366B4GToolStripMenuItem)
-        AnswerNext(DialogResult.OK, FileName)
-        AnswerNext(DialogResult.OK)
-        Main.SaveAsToolStripMenuItem.PerformClick()
+        SaveAs(FileName)
         ChooseModel(Main.CMM366WiFiToolStripMenuItem)
         OpenFile(FileName)
         Assert.IsType(Of CMMS.CMM366B_4G)(CMMS.Define.ContrConfig)
